@@ -256,6 +256,11 @@ Partial Public Class Main
     End Function
 
 
+    Delegate Sub AppendCheckBoxDelegate(ByVal CB As CheckBox, ByVal Checked As Boolean)
+    Delegate Sub AppendTextBoxDelegate(ByVal TB As TextBox, ByVal txt As String)
+    Delegate Sub AppendMaskedTextBoxDelegate(ByVal MTB As MaskedTextBox, ByVal txt As String)
+    Delegate Sub AppendComboBoxDelegate(ByVal TB As ComboBox, ByVal Nr As Integer)
+
     Private Sub AppendCheckBoxes(ByVal CB As CheckBox, ByVal Checked As Boolean)
         ' Controls may only be changed on the thread that created them. From any other thread the
         ' call goes through Invoke, which waits until the UI thread has run this method again with

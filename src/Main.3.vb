@@ -92,7 +92,7 @@ Partial Public Class Main
     ''' Stops the Timer2 progress display and clears the shared tick counter, so the next Timer1 or
     ''' Timer2 run starts from 0.
     ''' </summary>
-    Private Sub BWClient_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub BWClient_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BWClient.RunWorkerCompleted
         Timer2.Enabled = False
         time = 0
         pbProgressBar.Value = 0
@@ -101,7 +101,7 @@ Partial Public Class Main
         btnDisconnect.Enabled = True
     End Sub
 
-    Private Sub btnSearchQualalio_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnSearchQualalio_Click(sender As System.Object, e As System.EventArgs) Handles btnSearchQualalio.Click
         SearchQualalio()
     End Sub
 
@@ -138,8 +138,8 @@ Partial Public Class Main
                 0,
                 246
         }
-        ' WaitForPackets assumes this 4-byte request is queued first, ahead of the replies,
-        ' because the socket is bound to the port it sends to.
+        ' The socket is bound to the port it sends to, so unless it is bound to one address this
+        ' 4-byte request comes back to it ahead of the replies.
         client.Send(Bootme, Bootme.Length, "255.255.255.255", 30718)
         ' The pause lets replies queue up before WaitForPackets reads client.Available.
         Threading.Thread.Sleep(250)
@@ -150,7 +150,7 @@ Partial Public Class Main
 
     ''' <summary>
     ''' Reads the queued discovery datagrams, fills IP_UDP and MAC_UDP, rebuilds the device list and
-    ''' closes client when done. Index 0 holds the first datagram, which gets no MAC. Devices are
+    ''' closes client when done. Index 0 holds the request itself, which gets no MAC. Devices are
     ''' listed from index 1.
     ''' </summary>
     Sub WaitForPackets()
@@ -166,18 +166,17 @@ Partial Public Class Main
         IP_UDP(1) = ""
         lbQUALALIO.Items.Clear()
         Available = client.Available
-        ' Assumes 4 bytes for the request plus 30 bytes per reply. For example, 64 queued bytes
-        ' give (64 - 4) / 30 = 2, and the loop reads datagrams 0 to 2. The "/" result is rounded
-        ' when stored as an Integer, so leftover bytes round to the nearest whole count.
-        NrOfPackets = (Available - 4) / 30
 
+        ' One datagram a pass: Available may count the next datagram only, and a socket bound to
+        ' one address gets no copy of its own request, so replies are counted as they come.
         While Available > 0
-            ' The loop runs NrOfPackets + 1 times because datagram 0 is the request itself.
-            For i1 = 0 To NrOfPackets
                 Dim receivedBytes As Byte() = client.Receive(receivePoint)
 
-                ' Skipped for the first datagram, which is shorter than the 30 bytes needed for
-                ' offsets 24 to 29.
+                ' Only a reply carries offsets 24 to 29; the 4-byte request, when it comes back,
+                ' is kept at index 0 and not listed.
+                MacAvailable = receivedBytes.Length >= 30
+                If MacAvailable Then NrOfPackets += 1
+                i1 = If(MacAvailable, NrOfPackets, 0)
                 If (MacAvailable = True) Then
                     MacParts(0) = Hex(receivedBytes(24))
                     MacParts(1) = Hex(receivedBytes(25))
@@ -225,8 +224,6 @@ Partial Public Class Main
                 End While
 
                 Available = client.Available
-                MacAvailable = True
-            Next
         End While
 
         ' Starts at 1 to leave out datagram 0.
@@ -277,7 +274,7 @@ Partial Public Class Main
     ''' Broadcasts an "IP-SETUP" datagram carrying the new address. It then waits about 7 seconds on
     ''' the UI thread before searching again.
     ''' </summary>
-    Private Sub btnSetxPicoIP_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnSetxPicoIP_Click(sender As System.Object, e As System.EventArgs) Handles btnSetxPicoIP.Click
         MSARVIGOSetup.Enabled = False
         pbProgressBar.Value = 0
         DeactivateButtons()
@@ -368,32 +365,32 @@ Partial Public Class Main
         MSARVIGOSetup.Enabled = True
     End Sub
 
-    Private Sub MSARVIGOSetup_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub MSARVIGOSetup_MouseEnter(sender As Object, e As System.EventArgs) Handles MSARVIGOSetup.MouseEnter
         MSARVIGOSetup.ForeColor = Color.White
     End Sub
 
-    Private Sub MSARVIGOSetup_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub MSARVIGOSetup_MouseLeave(sender As Object, e As System.EventArgs) Handles MSARVIGOSetup.MouseLeave
         MSARVIGOSetup.ForeColor = Color.Gainsboro
     End Sub
 
-    Private Sub MSNetworkSetup_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub MSNetworkSetup_MouseEnter(sender As Object, e As System.EventArgs) Handles MSNetworkSetup.MouseEnter
         MSNetworkSetup.ForeColor = Color.White
     End Sub
 
-    Private Sub MSNetworkSetup_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub MSNetworkSetup_MouseLeave(sender As Object, e As System.EventArgs) Handles MSNetworkSetup.MouseLeave
         MSNetworkSetup.ForeColor = Color.Gainsboro
     End Sub
 
-    Private Sub MSAbout_MouseEnter(sender As Object, e As System.EventArgs)
+    Private Sub MSAbout_MouseEnter(sender As Object, e As System.EventArgs) Handles MSAbout.MouseEnter
         MSAbout.ForeColor = Color.White
     End Sub
 
-    Private Sub MSAbout_MouseLeave(sender As Object, e As System.EventArgs)
+    Private Sub MSAbout_MouseLeave(sender As Object, e As System.EventArgs) Handles MSAbout.MouseLeave
         MSAbout.ForeColor = Color.Gainsboro
 
     End Sub
 
-    Private Sub lbQualalio_SelectedIndexChanged(sender As Object, e As System.EventArgs)
+    Private Sub lbQualalio_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles lbQualalio.SelectedIndexChanged
         Dim ListBoxItem As String
         ListBoxItem = lbQUALALIO.SelectedItem
         If ListBoxItem Is Nothing Then
@@ -407,7 +404,7 @@ Partial Public Class Main
     ''' Timer1 drives the progress bar on its own 100-tick count, not from how far the sending has
     ''' got.
     ''' </summary>
-    Private Sub btnSendSettings_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnSendSettings_Click(sender As System.Object, e As System.EventArgs) Handles btnSendSettings.Click
         btnDisconnect.Enabled = False
 
         DeactivateButtons()
@@ -420,7 +417,7 @@ Partial Public Class Main
     ''' Runs on the worker thread. The order is faders 1 to 8, buttons 1 to 5, LEDs 1 to 5, fader
     ''' bank and heartbeat, then faders 9 to 16 addressed as "a" to "h".
     ''' </summary>
-    Private Sub BWClientSend_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BWClientSend_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BWClientSend.DoWork
 
         Dim SendDataIPDSP As String
         SendDataIPDSP = FaderIDCmd + "1" + Fader1
@@ -521,7 +518,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub BWClientSend_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub BWClientSend_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BWClientSend.RunWorkerCompleted
         ActivateButtons()
         btnDisconnect.Enabled = True
         BWClientSend.CancelAsync()
@@ -530,7 +527,7 @@ Partial Public Class Main
     ''' <summary>
     ''' The time counter is shared with Timer2. The bar is reset to 0 once it reaches 100.
     ''' </summary>
-    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         time += 1
         pbProgressBar.Value = time
         If pbProgressBar.Value = 100 Then
@@ -540,7 +537,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub Timer2_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer2_Tick(sender As System.Object, e As System.EventArgs) Handles Timer2.Tick
         time += 1
         pbProgressBar.Value = time
         If pbProgressBar.Value = 100 Then
@@ -554,7 +551,7 @@ Partial Public Class Main
     ''' <summary>
     ''' Owner-drawn list. While QualalioFound is False nothing is drawn, so the items stay blank.
     ''' </summary>
-    Private Sub lbQUALALIO_DrawItem(sender As Object, e As System.Windows.Forms.DrawItemEventArgs)
+    Private Sub lbQUALALIO_DrawItem(sender As Object, e As System.Windows.Forms.DrawItemEventArgs) Handles lbQUALALIO.DrawItem
         If QualalioFound = True Then
 
             e.DrawBackground()
@@ -574,11 +571,11 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub MSAbout_Click(sender As Object, e As System.EventArgs)
+    Private Sub MSAbout_Click(sender As Object, e As System.EventArgs) Handles MSAbout.Click
         About.Show()
     End Sub
 
-    Private Sub btnGetDSPIP_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnGetDSPIP_Click(sender As System.Object, e As System.EventArgs) Handles btnGetDSPIP.Click
         MSARVIGOSetup.Enabled = False
         DeactivateButtons()
         Timer3.Enabled = True
@@ -612,7 +609,7 @@ Partial Public Class Main
             returndata = ""
 
             While tnSocket.Available > 0
-                tnSocket.Receive(inStream, tnSocket.ReceiveBufferSize, Net.Sockets.SocketFlags.None)
+                tnSocket.Receive(inStream, inStream.Length, Net.Sockets.SocketFlags.None)
 
                 For c = 0 To 10000
                     ' Bytes 0, 1, 3, 255 and 251 become spaces, so the decoded text holds none of
@@ -643,7 +640,7 @@ Partial Public Class Main
             returndata = ""
 
             While tnSocket.Available > 0
-                tnSocket.Receive(inStream, tnSocket.ReceiveBufferSize, Net.Sockets.SocketFlags.None)
+                tnSocket.Receive(inStream, inStream.Length, Net.Sockets.SocketFlags.None)
 
                 For d = 0 To 10000
                     If (inStream(d) = 0 Or inStream(d) = 1 Or inStream(d) = 3 Or inStream(d) = 255 Or inStream(d) = 251) Then
@@ -663,7 +660,7 @@ Partial Public Class Main
             returndata = ""
 
             While tnSocket.Available > 0
-                tnSocket.Receive(inStream, tnSocket.ReceiveBufferSize, Net.Sockets.SocketFlags.None)
+                tnSocket.Receive(inStream, inStream.Length, Net.Sockets.SocketFlags.None)
 
                 For e = 0 To 10000
                     If (inStream(e) = 0 Or inStream(e) = 1 Or inStream(e) = 3 Or inStream(e) = 255 Or inStream(e) = 251) Then
@@ -682,7 +679,7 @@ Partial Public Class Main
             returndata = ""
 
             While tnSocket.Available > 0
-                tnSocket.Receive(inStream, tnSocket.ReceiveBufferSize, Net.Sockets.SocketFlags.None)
+                tnSocket.Receive(inStream, inStream.Length, Net.Sockets.SocketFlags.None)
 
                 For a = 0 To 10000
                     If (inStream(a) = 0 Or inStream(a) = 1 Or inStream(a) = 3 Or inStream(a) = 255 Or inStream(a) = 251) Then
@@ -701,7 +698,7 @@ Partial Public Class Main
             returndata = ""
 
             While tnSocket.Available > 0
-                tnSocket.Receive(inStream, tnSocket.ReceiveBufferSize, Net.Sockets.SocketFlags.None)
+                tnSocket.Receive(inStream, inStream.Length, Net.Sockets.SocketFlags.None)
 
                 For b = 0 To 10000
                     If (inStream(b) = 0 Or inStream(b) = 1 Or inStream(b) = 3 Or inStream(b) = 255 Or inStream(b) = 251) Then
@@ -729,7 +726,7 @@ Partial Public Class Main
             returndata = ""
 
             While tnSocket.Available > 0
-                tnSocket.Receive(inStream, tnSocket.ReceiveBufferSize, Net.Sockets.SocketFlags.None)
+                tnSocket.Receive(inStream, inStream.Length, Net.Sockets.SocketFlags.None)
 
                 For z = 0 To 10000
                     If (inStream(z) = 0 Or inStream(z) = 1 Or inStream(z) = 3 Or inStream(z) = 255 Or inStream(z) = 251) Then
@@ -804,6 +801,9 @@ Partial Public Class Main
     ''' <summary>
     ''' Invoke re-runs this on the button's UI thread and waits for it to finish.
     ''' </summary>
+    Delegate Sub AppendButtonDelegate(ByVal TB As Button, ByVal Value As Boolean)
+    Delegate Sub AppendRichTextBoxDelegate(ByVal TB As RichTextBox, ByVal txt As String)
+
     Private Sub AppendButtons(ByVal TB As Button, ByVal Value As Boolean)
         If TB.InvokeRequired Then
             TB.Invoke(New AppendButtonDelegate(AddressOf AppendButtons), New Object() {TB, Value})
@@ -820,7 +820,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click
         Dim Bootme As Byte()
         receivePoint = New IPEndPoint(IPAddress.Any, 30718)
         client = New UdpClient(30718)
@@ -842,7 +842,7 @@ Partial Public Class Main
     ''' Preset mode hides the ID fields and sets button ID "0001" and LED ID "0000". Leaving preset
     ''' mode does not restore the earlier IDs. They keep these values until edited.
     ''' </summary>
-    Private Sub cbx1_CheckedChanged(sender As Object, e As System.EventArgs)
+    Private Sub cbx1_CheckedChanged(sender As Object, e As System.EventArgs) Handles cbx1.CheckedChanged
         If cbx1.Checked = True Then
             mtbBtn1ID.Visible = False
             mtbLED1ID.Visible = False
@@ -867,7 +867,7 @@ Partial Public Class Main
     ''' <summary>
     ''' Same as cbx1 for button 2, with button ID "0002".
     ''' </summary>
-    Private Sub cbx2_CheckedChanged(sender As Object, e As System.EventArgs)
+    Private Sub cbx2_CheckedChanged(sender As Object, e As System.EventArgs) Handles cbx2.CheckedChanged
         If cbx2.Checked = True Then
             mtbBtn2ID.Visible = False
             mtbLED2ID.Visible = False

@@ -10,7 +10,7 @@ Partial Public Class Main
     ''' list. It writes fixed IDs so the send settings hold defined values while the entries are
     ''' hidden.
     ''' </summary>
-    Private Sub cbx3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbx3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbx3.CheckedChanged
         If cbx3.Checked = True Then
             mtbBtn3ID.Visible = False
             mtbLED3ID.Visible = False
@@ -45,7 +45,7 @@ Partial Public Class Main
     ''' <summary>
     ''' Same as the button 3 handler, for button 4, with the fixed ID "0004".
     ''' </summary>
-    Private Sub cbx4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbx4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbx4.CheckedChanged
         If cbx4.Checked = True Then
             mtbBtn4ID.Visible = False
             mtbLED4ID.Visible = False
@@ -68,7 +68,7 @@ Partial Public Class Main
         AllOK()
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
 
         SetupSettings()
 
@@ -535,7 +535,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub mtbF1max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF1max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF1max.KeyUp
         Check_mtbF1max()
     End Sub
     ''' <summary>
@@ -562,7 +562,7 @@ Partial Public Class Main
             notValid(0)
         End If
     End Sub
-    Private Sub mtbF2max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF2max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF2max.KeyUp
         Check_mtbF2max()
     End Sub
     Private Sub Check_mtbF2max()
@@ -581,7 +581,7 @@ Partial Public Class Main
 
         End If
     End Sub
-    Private Sub mtbF3max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF3max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF3max.KeyUp
         Check_mtbF3max()
     End Sub
     Private Sub Check_mtbF3max()
@@ -600,7 +600,7 @@ Partial Public Class Main
 
         End If
     End Sub
-    Private Sub mtbF4max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF4max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF4max.KeyUp
         Check_mtbF4max()
     End Sub
     Private Sub Check_mtbF4max()
@@ -619,7 +619,7 @@ Partial Public Class Main
 
         End If
     End Sub
-    Private Sub mtbF5max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF5max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF5max.KeyUp
         Check_mtbF5max()
     End Sub
     Private Sub Check_mtbF5max()
@@ -638,7 +638,7 @@ Partial Public Class Main
 
         End If
     End Sub
-    Private Sub mtbF6max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF6max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF6max.KeyUp
         Check_mtbF6max()
     End Sub
     Private Sub Check_mtbF6max()
@@ -657,7 +657,7 @@ Partial Public Class Main
 
         End If
     End Sub
-    Private Sub mtbF7max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF7max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF7max.KeyUp
         Check_mtbF7max()
     End Sub
     Private Sub Check_mtbF7max()
@@ -676,7 +676,7 @@ Partial Public Class Main
 
         End If
     End Sub
-    Private Sub mtbF8max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF8max_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF8max.KeyUp
         Check_mtbF8max()
     End Sub
     Private Sub Check_mtbF8max()
@@ -697,7 +697,7 @@ Partial Public Class Main
     End Sub
 
 
-    Private Sub mtbF1CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF1CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF1CID.KeyUp
         Check_mtbF1CID()
     End Sub
     ''' <summary>
@@ -720,7 +720,7 @@ Partial Public Class Main
 
         End If
     End Sub
-    Private Sub mtbF2CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF2CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF2CID.KeyUp
         Check_mtbF2CID()
     End Sub
     Private Sub Check_mtbF2CID()
@@ -739,7 +739,7 @@ Partial Public Class Main
 
         End If
     End Sub
-    Private Sub mtbF3CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF3CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF3CID.KeyUp
         Check_mtbF3CID()
     End Sub
     Private Sub Check_mtbF3CID()
@@ -758,7 +758,7 @@ Partial Public Class Main
 
         End If
     End Sub
-    Private Sub mtbF4CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF4CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF4CID.KeyUp
         Check_mtbF4CID()
     End Sub
     Private Sub Check_mtbF4CID()
@@ -777,7 +777,7 @@ Partial Public Class Main
 
         End If
     End Sub
-    Private Sub mtbF5CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF5CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF5CID.KeyUp
         Check_mtbF5CID()
     End Sub
     Private Sub Check_mtbF5CID()
@@ -796,7 +796,7 @@ Partial Public Class Main
 
         End If
     End Sub
-    Private Sub mtbF6CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF6CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF6CID.KeyUp
         Check_mtbF6CID()
     End Sub
     Private Sub Check_mtbF6CID()
@@ -815,7 +815,7 @@ Partial Public Class Main
 
         End If
     End Sub
-    Private Sub mtbF7CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF7CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF7CID.KeyUp
         Check_mtbF7CID()
     End Sub
     Private Sub Check_mtbF7CID()
@@ -834,7 +834,7 @@ Partial Public Class Main
 
         End If
     End Sub
-    Private Sub mtbF8CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbF8CID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbF8CID.KeyUp
         Check_mtbF8CID()
     End Sub
     Private Sub Check_mtbF8CID()
@@ -855,7 +855,7 @@ Partial Public Class Main
     End Sub
 
 
-    Private Sub mtbLED1ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbLED1ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbLED1ID.KeyUp
         Check_mtbLED1ID()
     End Sub
     Private Sub Check_mtbLED1ID()
@@ -874,7 +874,7 @@ Partial Public Class Main
 
         End If
     End Sub
-    Private Sub mtbLED2ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbLED2ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbLED2ID.KeyUp
         Check_mtbLED2ID()
     End Sub
     Private Sub Check_mtbLED2ID()
@@ -892,7 +892,7 @@ Partial Public Class Main
             notValid(33)
         End If
     End Sub
-    Private Sub mtbLED3ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbLED3ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbLED3ID.KeyUp
         Check_mtbLED3ID()
     End Sub
     Private Sub Check_mtbLED3ID()
@@ -912,7 +912,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub mtbLED4ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbLED4ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbLED4ID.KeyUp
         Check_mtbLED4ID()
     End Sub
     Private Sub Check_mtbLED4ID()
@@ -932,7 +932,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub mtbBtn1ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbBtn1ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbBtn1ID.KeyUp
         Check_mtbBtn1ID()
     End Sub
     Private Sub Check_mtbBtn1ID()
@@ -951,7 +951,7 @@ Partial Public Class Main
 
         End If
     End Sub
-    Private Sub mtbBtn2ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbBtn2ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbBtn2ID.KeyUp
         Check_mtbBtn2ID()
     End Sub
     Private Sub Check_mtbBtn2ID()
@@ -971,7 +971,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub mtbBtn3ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbBtn3ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbBtn3ID.KeyUp
         Check_mtbBtn3ID()
     End Sub
     Private Sub Check_mtbBtn3ID()
@@ -991,7 +991,7 @@ Partial Public Class Main
     End Sub
 
 
-    Private Sub mtbBtn4ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub mtbBtn4ID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles mtbBtn4ID.KeyUp
         Check_mtbBtn4ID()
     End Sub
     Private Sub Check_mtbBtn4ID()
@@ -1013,7 +1013,7 @@ Partial Public Class Main
     ''' <summary>
     ''' An empty selection leaves IPSelected and btnConnect as they were.
     ''' </summary>
-    Private Sub lbNetworkAdapter_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lbNetworkAdapter_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbNetworkAdapter.SelectedIndexChanged
 
         IP = lbNetworkAdapter.SelectedItem
         If IP = "" Then
@@ -1039,7 +1039,7 @@ Partial Public Class Main
     ''' Owner-drawn list item. The selected row is filled with the RGB 0, 97, 125 colour over the
     ''' default background.
     ''' </summary>
-    Private Sub lbNetworkAdapter_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs)
+    Private Sub lbNetworkAdapter_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles lbNetworkAdapter.DrawItem
         e.DrawBackground()
 
         If (e.State And System.Windows.Forms.DrawItemState.Selected) = System.Windows.Forms.DrawItemState.Selected Then

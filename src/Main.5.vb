@@ -307,7 +307,7 @@ Partial Public Class Main
             ' chunk read. inStream must be at least 10001 bytes, or the index loop throws and the
             ' Catch returns False.
             Do While tnSocket.Available > 0
-                tnSocket.Receive(inStream, CInt(tnSocket.ReceiveBufferSize), SocketFlags.None)
+                tnSocket.Receive(inStream, inStream.Length, SocketFlags.None)
                 Dim i As Integer
                 For i = 0 To 10000
                     ' These byte values are blanked to spaces so the decoded reply reads as ASCII
@@ -351,7 +351,7 @@ Partial Public Class Main
 
             returndata = ""
             Do While tnSocket.Available > 0
-                tnSocket.Receive(inStream, CInt(tnSocket.ReceiveBufferSize), SocketFlags.None)
+                tnSocket.Receive(inStream, inStream.Length, SocketFlags.None)
                 Dim i As Integer
                 For i = 0 To 10000
                     If inStream(i) = 0 Or inStream(i) = 1 Or inStream(i) = 3 Or inStream(i) = 255 Or inStream(i) = 251 Then
@@ -369,7 +369,7 @@ Partial Public Class Main
 
             returndata = ""
             Do While tnSocket.Available > 0
-                tnSocket.Receive(inStream, CInt(tnSocket.ReceiveBufferSize), SocketFlags.None)
+                tnSocket.Receive(inStream, inStream.Length, SocketFlags.None)
                 Dim i As Integer
                 For i = 0 To 10000
                     If inStream(i) = 0 Or inStream(i) = 1 Or inStream(i) = 3 Or inStream(i) = 255 Or inStream(i) = 251 Then
@@ -387,7 +387,7 @@ Partial Public Class Main
 
             returndata = ""
             Do While tnSocket.Available > 0
-                tnSocket.Receive(inStream, CInt(tnSocket.ReceiveBufferSize), SocketFlags.None)
+                tnSocket.Receive(inStream, inStream.Length, SocketFlags.None)
                 Dim i As Integer
                 For i = 0 To 10000
                     If inStream(i) = 0 Or inStream(i) = 1 Or inStream(i) = 3 Or inStream(i) = 255 Or inStream(i) = 251 Then
@@ -405,7 +405,7 @@ Partial Public Class Main
 
             returndata = ""
             Do While tnSocket.Available > 0
-                tnSocket.Receive(inStream, CInt(tnSocket.ReceiveBufferSize), SocketFlags.None)
+                tnSocket.Receive(inStream, inStream.Length, SocketFlags.None)
                 Dim i As Integer
                 For i = 0 To 10000
                     If inStream(i) = 0 Or inStream(i) = 1 Or inStream(i) = 3 Or inStream(i) = 255 Or inStream(i) = 251 Then
@@ -432,7 +432,7 @@ Partial Public Class Main
 
             returndata = ""
             Do While tnSocket.Available > 0
-                tnSocket.Receive(inStream, CInt(tnSocket.ReceiveBufferSize), SocketFlags.None)
+                tnSocket.Receive(inStream, inStream.Length, SocketFlags.None)
                 Dim i As Integer
                 For i = 0 To 10000
                     If inStream(i) = 0 Or inStream(i) = 1 Or inStream(i) = 3 Or inStream(i) = 255 Or inStream(i) = 251 Then
@@ -457,7 +457,7 @@ Partial Public Class Main
 
             returndata = ""
             Do While tnSocket.Available > 0
-                tnSocket.Receive(inStream, CInt(tnSocket.ReceiveBufferSize), SocketFlags.None)
+                tnSocket.Receive(inStream, inStream.Length, SocketFlags.None)
                 Dim i As Integer
                 For i = 0 To 10000
                     If inStream(i) = 0 Or inStream(i) = 1 Or inStream(i) = 3 Or inStream(i) = 255 Or inStream(i) = 251 Then
@@ -612,7 +612,7 @@ Partial Public Class Main
                 btnIdentify.Enabled = True
                 ControlBox = False
                 MSNetworkSetup.Enabled = False
-                gbQUALALIOSetup.Visible = True
+                gbARVIGOSetup.Visible = True
                 gbNetworkSetup.Visible = False
                 lbDisconnectInfo1.Visible = True
                 lbDisconnectInfo2.Visible = True

@@ -118,8 +118,8 @@ Partial Class Main
         Me.btnIdentify = New System.Windows.Forms.Button
         Me.btnConnect = New System.Windows.Forms.Button
         Me.btnDisconnect = New System.Windows.Forms.Button
-        Me.btnSearchArvigo = New System.Windows.Forms.Button
-        Me.lbARVIGO = New System.Windows.Forms.ListBox
+        Me.btnSearchQualalio = New System.Windows.Forms.Button
+        Me.lbQUALALIO = New System.Windows.Forms.ListBox
         Me.gbNetworkSetup = New System.Windows.Forms.GroupBox
         Me.tbPortDSPSet = New System.Windows.Forms.TextBox
         Me.cbPortNew = New System.Windows.Forms.ComboBox
@@ -1341,8 +1341,8 @@ Partial Class Main
         Me.gbFindArvigo.Controls.Add(Me.btnIdentify)
         Me.gbFindArvigo.Controls.Add(Me.btnConnect)
         Me.gbFindArvigo.Controls.Add(Me.btnDisconnect)
-        Me.gbFindArvigo.Controls.Add(Me.btnSearchArvigo)
-        Me.gbFindArvigo.Controls.Add(Me.lbARVIGO)
+        Me.gbFindArvigo.Controls.Add(Me.btnSearchQualalio)
+        Me.gbFindArvigo.Controls.Add(Me.lbQUALALIO)
         Me.gbFindArvigo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.gbFindArvigo.Location = New System.Drawing.Point(12, 44)
         Me.gbFindArvigo.Name = "gbFindArvigo"
@@ -1384,26 +1384,26 @@ Partial Class Main
         Me.btnDisconnect.Text = "Disconnect"
         Me.btnDisconnect.UseVisualStyleBackColor = True
         '
-        'btnSearchArvigo
+        'btnSearchQualalio
         '
-        Me.btnSearchArvigo.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnSearchArvigo.Location = New System.Drawing.Point(310, 19)
-        Me.btnSearchArvigo.Name = "btnSearchArvigo"
-        Me.btnSearchArvigo.Size = New System.Drawing.Size(75, 23)
-        Me.btnSearchArvigo.TabIndex = 50
-        Me.btnSearchArvigo.Text = "Search"
-        Me.btnSearchArvigo.UseVisualStyleBackColor = True
+        Me.btnSearchQualalio.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnSearchQualalio.Location = New System.Drawing.Point(310, 19)
+        Me.btnSearchQualalio.Name = "btnSearchQualalio"
+        Me.btnSearchQualalio.Size = New System.Drawing.Size(75, 23)
+        Me.btnSearchQualalio.TabIndex = 50
+        Me.btnSearchQualalio.Text = "Search"
+        Me.btnSearchQualalio.UseVisualStyleBackColor = True
         '
-        'lbARVIGO
+        'lbQUALALIO
         '
-        Me.lbARVIGO.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
-        Me.lbARVIGO.Font = New System.Drawing.Font("Courier New", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbARVIGO.FormattingEnabled = True
-        Me.lbARVIGO.ItemHeight = 14
-        Me.lbARVIGO.Location = New System.Drawing.Point(6, 19)
-        Me.lbARVIGO.Name = "lbARVIGO"
-        Me.lbARVIGO.Size = New System.Drawing.Size(295, 60)
-        Me.lbARVIGO.TabIndex = 0
+        Me.lbQUALALIO.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.lbQUALALIO.Font = New System.Drawing.Font("Courier New", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbQUALALIO.FormattingEnabled = True
+        Me.lbQUALALIO.ItemHeight = 14
+        Me.lbQUALALIO.Location = New System.Drawing.Point(6, 19)
+        Me.lbQUALALIO.Name = "lbQUALALIO"
+        Me.lbQUALALIO.Size = New System.Drawing.Size(295, 60)
+        Me.lbQUALALIO.TabIndex = 0
         '
         'gbNetworkSetup
         '
@@ -1644,7 +1644,7 @@ Partial Class Main
         '
         'mtbIPDSPNew
         '
-        Me.mtbIPDSPNew.Culture = New System.Globalization.CultureInfo("dv-MV")
+        Me.mtbIPDSPNew.Culture = System.Globalization.CultureInfo.InvariantCulture
         Me.mtbIPDSPNew.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.mtbIPDSPNew.Location = New System.Drawing.Point(84, 28)
         Me.mtbIPDSPNew.Mask = "000.000.000.000"

@@ -99,8 +99,8 @@ Partial Public Class Main
     Friend WithEvents mtbIPxPicoNew As System.Windows.Forms.MaskedTextBox '= initially nothing
     Friend WithEvents lbIPxPicoNew As System.Windows.Forms.Label '= initially nothing
     Friend WithEvents gbFindArvigo As System.Windows.Forms.GroupBox '= initially nothing
-    Friend WithEvents btnSearchArvigo As System.Windows.Forms.Button '= initially nothing
-    Friend WithEvents lbARVIGO As System.Windows.Forms.ListBox '= initially nothing
+    Friend WithEvents btnSearchQualalio As System.Windows.Forms.Button '= initially nothing
+    Friend WithEvents lbQUALALIO As System.Windows.Forms.ListBox '= initially nothing
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox '= initially nothing
     Friend WithEvents btnSendSettings As System.Windows.Forms.Button '= initially nothing
     Friend WithEvents BWClientSend As System.ComponentModel.BackgroundWorker '= initially nothing
@@ -252,7 +252,7 @@ Partial Public Class Main
     ''' <summary>
     ''' Addresses in these fields are kept as dotted text, not as IPAddress objects.
     ''' </summary>
-    Dim IPArvigo As String
+    Dim IPQualalio As String
     Dim IPArvigoNew As String
     ''' <summary>
     ''' Starts False, since no initializer is given.
@@ -274,7 +274,7 @@ Partial Public Class Main
     ''' "10", "0", "0", "5" for 10.0.0.5. A fifth part would not fit.
     ''' </summary>
     Dim IPArray(3) As String 'StringArray for the IP in different Bytes
-    Dim IPArvigoArray(3) As String
+    Dim IPQualalioArray(3) As String
     Dim WrongAdapater As Boolean
 
     ''' <summary>
@@ -432,7 +432,7 @@ Partial Public Class Main
     ''' </summary>
     Dim WrongDevice As Boolean = False
     Dim IPvalid As Boolean = False
-    Dim ArvigoFound As Boolean = False
+    Dim QualalioFound As Boolean = False
 
     ''' <summary>
     ''' Kept as a plain host name without a scheme.
