@@ -116,8 +116,8 @@ Partial Public Class Main
 
         Dim bRepeater As Boolean = True
         ' With Multinetwork the socket binds to the chosen local address IP instead of all
-        ' adapters.
-        If Multinetwork = True Then
+        ' adapters, once one is chosen.
+        If Multinetwork = True And IPSelected = True Then
             If bRepeater = True Then
                 receivePoint = New IPEndPoint(IPAddress.Parse(IP), 30718)
                 client = New UdpClient(receivePoint)
