@@ -22,7 +22,7 @@ Public Class About
         FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         MaximizeBox = False
         MinimizeBox = False
-        StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Text = "About"
     End Sub
 

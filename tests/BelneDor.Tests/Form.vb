@@ -53,11 +53,6 @@ Public Module Form
         End While
         Return True
     End Function
-
-    ''' <summary>Lets the form run until its running job ends.</summary>
-    Sub Settle(ByVal main As BelneDor.Main)
-        WaitFor(Function() main.pbProgressBar.Value = 0 And Not main.BWConnect.IsBusy And Not main.BWDisconnect.IsBusy And Not main.BWClient.IsBusy And Not main.BWClientSend.IsBusy And Not main.BWGetIPDSP.IsBusy And Not main.BWSetDSPIP.IsBusy)
-    End Sub
 End Module
 
 ''' <summary>
