@@ -18,6 +18,7 @@ Partial Public Class Main
         cbPreset3.Visible = False
         cbPreset4.Visible = False
         gbNetworkSetup.Visible = False
+        gbNetworkSetup.Location = gbARVIGOSetup.Location
 
         ' Every IPv4 address of this PC but loopback. With more than one, the user chooses the
         ' adapter that the panels are reached through.

@@ -19,6 +19,7 @@ Public Class StartTests
                 main.MSNetworkSetup.PerformClick()
                 Assert.True(main.gbNetworkSetup.Visible)
                 Assert.False(main.gbARVIGOSetup.Visible)
+                Assert.Equal(main.gbARVIGOSetup.Location, main.gbNetworkSetup.Location)
                 main.MSARVIGOSetup.PerformClick()
                 Assert.True(main.gbARVIGOSetup.Visible)
                 Assert.False(main.gbNetworkSetup.Visible)
