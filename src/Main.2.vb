@@ -10,7 +10,7 @@ Partial Public Class Main
     ''' Reads Settings(0) to Settings(27) in a fixed order: 0 to 15 are faders F1 to F16, 16 to 20
     ''' are buttons B1 to B5, 21 to 25 are LEDs L1 to L5, 26 is the heartbeat and 27 is the fader
     ''' bank. An array with fewer than 28 lines throws IndexOutOfRangeException. The parsed values
-    ''' stay in the class fields after the call.
+    ''' stay in the class fields after the call, and True is returned.
     ''' </summary>
     Public Function SettingAuswerten(ByVal Settings As String()) As Boolean
 
@@ -167,12 +167,10 @@ Partial Public Class Main
         HeartbeatID = Replace(HeartbeatID, Chr(13), "")
 
         'change Checkboxes
-        If HBEnadle = True Then
-            ' The heartbeat controls are only written when it is enabled. Otherwise cbHeartbeat
-            ' and mtbHeartbeat keep whatever they showed before this call.
-            AppendCheckBoxes(cbHeartbeat, True)
-            AppendMaskedTextBoxes(mtbHeartbeat, HeartbeatID)
-        End If
+        ' The heartbeat controls are always written, so a disabled heartbeat clears an earlier
+        ' tick and ID. Replace above turns an empty ID into Nothing, which the box is not given.
+        AppendCheckBoxes(cbHeartbeat, HBEnadle)
+        AppendMaskedTextBoxes(mtbHeartbeat, If(HeartbeatID, ""))
 
         'Faderbank
         Nr = InStr(Settings(27), "N")
@@ -184,7 +182,7 @@ Partial Public Class Main
             LEDBB = True
         End If
 
-        ' Unlike the heartbeat box, the fader-bank box is always written, so a flag other than "1"
+        ' Like the heartbeat box, the fader-bank box is always written, so a flag other than "1"
         ' clears an earlier tick.
         If LEDBB = True Then
             AppendCheckBoxes(cbFaderbank, True)
@@ -252,7 +250,7 @@ Partial Public Class Main
 
         AllOK()
 
-
+        Return True
     End Function
 
 

@@ -321,20 +321,29 @@ Partial Public Class Main
         sMac = Microsoft.VisualBasic.Right(sMac, 5)
         XpicoMac = Split(sMac, ":")
 
-        ' Each part must be numeric and from 0 to 255, or Convert throws. Nothing here catches it.
-        i1 = Convert.ToInt32(XPicoNew(0))
-        i2 = Convert.ToInt32(XPicoNew(1))
-        i3 = Convert.ToInt32(XPicoNew(2))
-        i4 = Convert.ToInt32(XPicoNew(3))
-        iWert1 = Convert.ToInt32(XpicoMac(0), 16)
-        iWert2 = Convert.ToInt32(XpicoMac(1), 16)
+        ' Each part must be numeric and from 0 to 255, or Convert throws. Then the entry is cleared,
+        ' as the ID fields clear a value out of range, the port is freed and the buttons come back.
+        Try
+            i1 = Convert.ToInt32(XPicoNew(0))
+            i2 = Convert.ToInt32(XPicoNew(1))
+            i3 = Convert.ToInt32(XPicoNew(2))
+            i4 = Convert.ToInt32(XPicoNew(3))
+            iWert1 = Convert.ToInt32(XpicoMac(0), 16)
+            iWert2 = Convert.ToInt32(XpicoMac(1), 16)
 
-        b1 = Convert.ToByte(i1)
-        b2 = Convert.ToByte(i2)
-        b3 = Convert.ToByte(i3)
-        b4 = Convert.ToByte(i4)
-        by1 = Convert.ToByte(iWert1)
-        by2 = Convert.ToByte(iWert2)
+            b1 = Convert.ToByte(i1)
+            b2 = Convert.ToByte(i2)
+            b3 = Convert.ToByte(i3)
+            b4 = Convert.ToByte(i4)
+            by1 = Convert.ToByte(iWert1)
+            by2 = Convert.ToByte(iWert2)
+        Catch ex As Exception
+            client.Close()
+            mtbIPxPicoNew.Text = ""
+            ActivateButtons()
+            MSARVIGOSetup.Enabled = True
+            Exit Sub
+        End Try
 
         ' Layout: bytes 4 to 11 hold "IP-SETUP", bytes 14 and 15 hold the last two MAC octets, and
         ' bytes 16 to 19 hold the new address in dotted order.
@@ -556,9 +565,9 @@ Partial Public Class Main
 
             e.DrawBackground()
             If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
-                Dim Cyan As Brush
-                Cyan = New SolidBrush(Color.FromArgb(0, 97, 125))
-                e.Graphics.FillRectangle(Cyan, e.Bounds)
+                Using Cyan As New SolidBrush(Color.FromArgb(0, 97, 125))
+                    e.Graphics.FillRectangle(Cyan, e.Bounds)
+                End Using
             End If
             ' Alles andere sollte das Selbe bleiben:
             Using textBrush As New SolidBrush(e.ForeColor)
@@ -754,9 +763,12 @@ Partial Public Class Main
             Next
 
         Catch ex As Exception
-            ' Any failure, e.g. a short reply making Substring throw, re-enables the buttons and
-            ' returns. The port box may already have been updated by then.
+            ' Any failure, e.g. a short reply making Substring throw, closes the menu connection,
+            ' re-enables the buttons, tells the user and returns. The port box may already have
+            ' been updated by then.
+            If tnSocket IsNot Nothing Then tnSocket.Close()
             ActivateButtons()
+            MsgBox("An Error occured, please try it again.", MsgBoxStyle.Critical, "Error")
             Exit Sub
         End Try
     End Sub
@@ -840,7 +852,7 @@ Partial Public Class Main
 
     ''' <summary>
     ''' Preset mode hides the ID fields and sets button ID "0001" and LED ID "0000". Leaving preset
-    ''' mode does not restore the earlier IDs. They keep these values until edited.
+    ''' mode takes the IDs from the fields again.
     ''' </summary>
     Private Sub cbx1_CheckedChanged(sender As Object, e As System.EventArgs) Handles cbx1.CheckedChanged
         If cbx1.Checked = True Then
@@ -853,6 +865,8 @@ Partial Public Class Main
             Button1Preset = "1"
             Button1ID = "0001"
             LED1ID = "0000"
+            AllValid(37) = True
+            AllValid(32) = True
         Else
             mtbBtn1ID.Visible = True
             mtbLED1ID.Visible = True
@@ -860,6 +874,8 @@ Partial Public Class Main
             cbPreset1.Visible = False
             LineShape1.X2 = 1100
             Button1Preset = "0"
+            Check_mtbBtn1ID()
+            Check_mtbLED1ID()
         End If
         AllOK()
     End Sub
@@ -878,6 +894,8 @@ Partial Public Class Main
             Button2Preset = "1"
             Button2ID = "0002"
             LED2ID = "0000"
+            AllValid(38) = True
+            AllValid(33) = True
         Else
             mtbBtn2ID.Visible = True
             mtbLED2ID.Visible = True
@@ -885,6 +903,8 @@ Partial Public Class Main
             cbPreset2.Visible = False
             LineShape3.X2 = 1100
             Button2Preset = "0"
+            Check_mtbBtn2ID()
+            Check_mtbLED2ID()
         End If
         AllOK()
     End Sub

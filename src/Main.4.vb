@@ -8,7 +8,7 @@ Partial Public Class Main
     ''' <summary>
     ''' Preset mode for button 3 replaces the manual button, LED and direction entries with a preset
     ''' list. It writes fixed IDs so the send settings hold defined values while the entries are
-    ''' hidden.
+    ''' hidden, and counts those IDs as valid.
     ''' </summary>
     Private Sub cbx3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbx3.CheckedChanged
         If cbx3.Checked = True Then
@@ -27,15 +27,19 @@ Partial Public Class Main
             Button3Preset = "1"
             Button3ID = "0003"
             LED3ID = "0000"
+            AllValid(39) = True
+            AllValid(34) = True
         Else
             mtbBtn3ID.Visible = True
             mtbLED3ID.Visible = True
             cbDirection3.Visible = True
             cbPreset3.Visible = False
             LineShape2.X2 = 1100
-            ' Leaving preset mode does not copy the text box values back into Button3ID or LED3ID.
-            ' They change again only when Check_mtbBtn3ID or Check_mtbLED3ID accepts an entry.
+            ' Leaving preset mode checks the entries again, so Button3ID, LED3ID and their flags
+            ' follow what the text boxes show.
             Button3Preset = "0"
+            Check_mtbBtn3ID()
+            Check_mtbLED3ID()
         End If
         ' Re-evaluates the send button, because the mode change can alter which values it depends
         ' on.
@@ -57,6 +61,8 @@ Partial Public Class Main
             Button4Preset = "1"
             Button4ID = "0004"
             LED4ID = "0000"
+            AllValid(40) = True
+            AllValid(35) = True
         Else
             mtbBtn4ID.Visible = True
             mtbLED4ID.Visible = True
@@ -64,6 +70,8 @@ Partial Public Class Main
             cbPreset4.Visible = False
             LineShape4.X2 = 1100
             Button4Preset = "0"
+            Check_mtbBtn4ID()
+            Check_mtbLED4ID()
         End If
         AllOK()
     End Sub
@@ -84,16 +92,19 @@ Partial Public Class Main
         Dim splitString() As String
         receivePoint = New IPEndPoint(IPAddress.Any, 48630)
         ' Binding the fixed port 48630 fails with a SocketException if another socket still holds
-        ' it. The Close at the end releases it for the next call.
+        ' it. The Close at the end releases it for the next call, also when a command fails.
         client = New UdpClient(48630)
-        ConvertandSendUDP(StartCommunication)
-        ConvertandSendUDP(OpenSetup)
-        ConvertandSendUDP(GetAll)
-        ' answer holds the reply read after GetAll. If the device did not reply to GetAll within
-        ' the wait, it holds an earlier reply instead. splitString has one entry per CR-separated
-        ' line.
-        splitString = Split(answer, Chr(13))
-        client.Close()
+        Try
+            ConvertandSendUDP(StartCommunication)
+            ConvertandSendUDP(OpenSetup)
+            ConvertandSendUDP(GetAll)
+            ' answer holds the reply read after GetAll. If the device did not reply to GetAll
+            ' within the wait, it holds an earlier reply instead. splitString has one entry per
+            ' CR-separated line.
+            splitString = Split(answer, Chr(13))
+        Finally
+            client.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Sends Data as one UDP datagram to IPQualalio on port 10001, ending in a carriage return,
@@ -163,7 +174,7 @@ Partial Public Class Main
     ''' <summary>
     ''' Clears flag Nr, then clears the flag of every entry whose mask is not complete. AllValid
     ''' index map: 0-15 fader max, 16-31 fader CID, 32-36 LED1-5, 37-41 button 1-5, 42 heartbeat. A
-    ''' control hidden by a preset checkbox still drives its flag through its mask state.
+    ''' button or LED entry hidden by its preset checkbox keeps its flag, as the preset sets its ID.
     ''' </summary>
     Private Sub notValid(ByVal Nr As Integer)
         AllValid(Nr) = False
@@ -265,32 +276,32 @@ Partial Public Class Main
             AllValid(31) = False
         End If
 
-        If (mtbLED1ID.MaskCompleted = False) Then
+        If (mtbLED1ID.MaskCompleted = False And cbx1.Checked = False) Then
             AllValid(32) = False
         End If
-        If (mtbLED2ID.MaskCompleted = False) Then
+        If (mtbLED2ID.MaskCompleted = False And cbx2.Checked = False) Then
             AllValid(33) = False
         End If
-        If (mtbLED3ID.MaskCompleted = False) Then
+        If (mtbLED3ID.MaskCompleted = False And cbx3.Checked = False) Then
             AllValid(34) = False
         End If
-        If (mtbLED4ID.MaskCompleted = False) Then
+        If (mtbLED4ID.MaskCompleted = False And cbx4.Checked = False) Then
             AllValid(35) = False
         End If
         If (mtbLED5ID.MaskCompleted = False) Then
             AllValid(36) = False
         End If
 
-        If (mtbBtn1ID.MaskCompleted = False) Then
+        If (mtbBtn1ID.MaskCompleted = False And cbx1.Checked = False) Then
             AllValid(37) = False
         End If
-        If (mtbBtn2ID.MaskCompleted = False) Then
+        If (mtbBtn2ID.MaskCompleted = False And cbx2.Checked = False) Then
             AllValid(38) = False
         End If
-        If (mtbBtn3ID.MaskCompleted = False) Then
+        If (mtbBtn3ID.MaskCompleted = False And cbx3.Checked = False) Then
             AllValid(39) = False
         End If
-        If (mtbBtn4ID.MaskCompleted = False) Then
+        If (mtbBtn4ID.MaskCompleted = False And cbx4.Checked = False) Then
             AllValid(40) = False
         End If
         If (mtbBtn5ID.MaskCompleted = False) Then
@@ -1043,8 +1054,9 @@ Partial Public Class Main
         e.DrawBackground()
 
         If (e.State And System.Windows.Forms.DrawItemState.Selected) = System.Windows.Forms.DrawItemState.Selected Then
-            Dim brush As System.Drawing.Brush = New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(0, 97, 125))
-            e.Graphics.FillRectangle(brush, e.Bounds)
+            Using brush As New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(0, 97, 125))
+                e.Graphics.FillRectangle(brush, e.Bounds)
+            End Using
         End If
 
         Using brush As New System.Drawing.SolidBrush(e.ForeColor)

@@ -275,10 +275,11 @@ Partial Public Class Main
 
     ''' <summary>
     ''' Drives the device's text menu on port 9999 by sending keystrokes with fixed pauses. It
-    ''' returns True when every step ran and False on any exception, without saying which step
-    ''' failed. The device's menu position depends on the exact count and order of sends.
+    ''' returns True when every step ran and False on any exception or when the menu twice lacks
+    ''' the remote address, without saying which step failed. The device's menu position depends
+    ''' on the exact count and order of sends.
     ''' </summary>
-    Function setnewDSPIP()
+    Function setnewDSPIP(Optional ByVal Retry As Boolean = True)
 
         Dim IPdata(3) As String
 
@@ -321,10 +322,12 @@ Partial Public Class Main
 
             Dim IPDSPstart As Integer = InStr(returndata, "Remote IP Adr: ")
 
-            ' When the reply lacks the marker, the whole sequence starts again with a fresh
-            ' connect before continuing here.
+            ' When the reply lacks the marker, the whole sequence starts once more with a fresh
+            ' connect, and its result is returned; a second miss returns False.
             If IPDSPstart = 0 Then
-                setnewDSPIP()
+                If Retry = False Then Return False
+                tnSocket.Close()
+                Return setnewDSPIP(False)
             ElseIf IPDSPchanged = False Then
 
                 ' InStr is 1-based, so IPDSPstart + 14 as a 0-based index points just past the
@@ -495,13 +498,17 @@ Partial Public Class Main
                         WrongAdapater = False
 
                         ' IPDSPchanged is set first so setnewDSPIP doesn't re-capture the old
-                        ' address. The next line then makes disconnect restore the address chosen
-                        ' here instead of the one read at connect.
+                        ' address. Once it is set, the next line makes disconnect restore the
+                        ' address chosen here instead of the one read at connect; when it fails,
+                        ' the user is told and the next connect reads the address again.
                         IPDSPchanged = True
 
-                        setnewDSPIP()
-
-                        IPDSPSetold = IPDSP
+                        If setnewDSPIP() = True Then
+                            IPDSPSetold = IPDSP
+                        Else
+                            IPDSPchanged = False
+                            MsgBox("An Error occured, please try it again.", MsgBoxStyle.Critical, "Error")
+                        End If
 
                     Else
 
@@ -541,9 +548,12 @@ Partial Public Class Main
 
                         IPDSPchanged = True
 
-                        setnewDSPIP()
-
-                        IPDSPSetold = IPDSP
+                        If setnewDSPIP() = True Then
+                            IPDSPSetold = IPDSP
+                        Else
+                            IPDSPchanged = False
+                            MsgBox("An Error occured, please try it again.", MsgBoxStyle.Critical, "Error")
+                        End If
 
                     Else
 
@@ -586,10 +596,12 @@ Partial Public Class Main
         time = 0
 
         ' The menu connection is shut down after a manual address change so the next connect opens
-        ' a fresh one.
-        tnSocket.Shutdown(SocketShutdown.Both)
-        tnSocket.Disconnect(True)
-        tnSocket.Close()
+        ' a fresh one. With the wrong range none was opened, and there is nothing to shut down.
+        If tnSocket IsNot Nothing AndAlso tnSocket.Connected Then
+            tnSocket.Shutdown(SocketShutdown.Both)
+            tnSocket.Disconnect(True)
+            tnSocket.Close()
+        End If
 
         MSARVIGOSetup.Enabled = True
 
@@ -692,8 +704,9 @@ Partial Public Class Main
         tnSocket.Disconnect(True)
         tnSocket.Close()
 
-        ' Closing the client frees port 48630 for the next connect, which binds a new one.
-        client.Close()
+        ' Closing the client frees port 48630 for the next connect, which binds a new one. After a
+        ' failure it stays open, so that Disconnect can be clicked again.
+        If success = True Then client.Close()
 
     End Sub
 
@@ -705,7 +718,6 @@ Partial Public Class Main
 
         BWDisconnect.CancelAsync()
 
-        success = True
         Connected = False
 
         If success = True Then
@@ -720,6 +732,9 @@ Partial Public Class Main
             btnSearchQualalio.Enabled = True
             lbQUALALIO.Enabled = True
             btnIdentify.Enabled = False
+            ' The old address is written back, so the next connect reads it anew.
+            IPDSPSetold = ""
+            IPDSPchanged = False
         Else
             btnConnect.Enabled = False
             btnDisconnect.Enabled = True
@@ -728,8 +743,6 @@ Partial Public Class Main
             btnSearchQualalio.Enabled = False
             lbQUALALIO.Enabled = False
         End If
-
-        IPDSPSetold = ""
 
     End Sub
 

@@ -5,7 +5,8 @@
 #   bd-app    the program, one adapter: 10.77.0.10
 #   bd-app2   the program, two adapters: 10.77.0.20 and 10.78.0.20 (no panel behind it)
 #   bd-panel  panel A 10.77.0.2 (00:20:4A:12:0A:01) and panel B 10.77.0.3 (00:20:4A:12:0B:02),
-#             B answering another firmware text, a wrong device; their output goes to LOGDIR.
+#             B answering another firmware text, a wrong device; their output goes to LOGDIR,
+#             and A's process ID to A.pid there.
 # Usage: stubs/panel-net.sh up [LOGDIR]    then: ip netns exec bd-app xvfb-run -a mono src/bin/Debug/net48/BelneDor.exe
 #        stubs/panel-net.sh down
 set -e
@@ -50,6 +51,7 @@ ip -n bd-app2 link set eth1 up
 mkdir -p "$logs"
 panel="$here/Panel/bin/Debug/net48/Panel.exe"
 ip netns exec bd-panel mono "$panel" --address 10.77.0.2 --mac 00:20:4A:12:0A:01 > "$logs/A.log" 2>&1 &
+echo $! > "$logs/A.pid"
 ip netns exec bd-panel mono "$panel" --address 10.77.0.3 --mac 00:20:4A:12:0B:02 --firmware OtherDevice=V2.0 > "$logs/B.log" 2>&1 &
 for p in A B; do
     for i in $(seq 100); do grep -q ready "$logs/$p.log" 2>/dev/null && break; sleep 0.1; done

@@ -24,7 +24,15 @@ Public Class AdapterTests
 
                     main.lbNetworkAdapter.SelectedItem = "10.77.0.20"
                     PanelTests.Search(main, "10.77.0.2")
+                    main.MSNetworkSetup.PerformClick()
+                    main.btnGetDSPIP.PerformClick()
+                    Assert.True(WaitFor(Function() main.btnGetDSPIP.Enabled))
                     main.lbNetworkAdapter.SelectedItem = "10.78.0.20"
+                    main.mtbIPDSPNew.Text = "010077000050"
+                    main.btnSetIPDSPnew.PerformClick()
+                    Assert.True(WaitFor(Function() Not main.BWSetDSPIP.IsBusy))
+                    Assert.Equal("Wrong IP-range!", boxes.Captions.Last())
+                    Assert.True(main.MSARVIGOSetup.Enabled)
                     main.btnConnect.PerformClick()
                     Assert.Equal("Wrong IP-range!", boxes.Captions.Last())
                     Assert.True(main.btnConnect.Enabled)

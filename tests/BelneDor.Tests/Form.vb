@@ -86,4 +86,12 @@ Public Module Stand
         Dim logs As String = If(Environment.GetEnvironmentVariable("PANEL_LOGS"), "/tmp/belnedor-panel")
         Return IO.File.ReadAllText(IO.Path.Combine(logs, name & ".log"))
     End Function
+
+    Private Declare Function kill Lib "libc" (ByVal pid As Integer, ByVal signal As Integer) As Integer
+
+    ''' <summary>Stops panel A's stand-in, a panel that no longer answers, or lets it go on.</summary>
+    Sub Freeze(ByVal frozen As Boolean)
+        Dim logs As String = If(Environment.GetEnvironmentVariable("PANEL_LOGS"), "/tmp/belnedor-panel")
+        kill(CInt(IO.File.ReadAllText(IO.Path.Combine(logs, "A.pid"))), If(frozen, 19, 18))
+    End Sub
 End Module

@@ -50,6 +50,17 @@ Public Class PanelTests
                     Assert.True(main.gbARVIGOSetup.Visible)
                     Assert.True(main.gbFWVersion.Visible)
                     Assert.False(main.btnSearchQualalio.Enabled)
+
+                    ' A panel that stops answering: the disconnect fails and can be clicked again.
+                    Freeze(True)
+                    Try
+                        main.btnDisconnect.PerformClick()
+                        Assert.True(WaitFor(Function() Not main.BWDisconnect.IsBusy))
+                    Finally
+                        Freeze(False)
+                    End Try
+                    Assert.True(main.btnDisconnect.Enabled)
+                    Assert.False(main.btnConnect.Enabled)
                     Disconnect(main)
                     Assert.Equal("setup saved: remote 10.77.0.99:48630", LastLine("A"))
                 End Using
@@ -138,6 +149,29 @@ Public Class PanelTests
                 main.mtbLED5ID.Text = "0101"
                 Assert.True(main.btnSendSettings.Enabled)
 
+                ' A preset stands for its hidden IDs; leaving it takes the IDs shown again.
+                main.mtbBtn3ID.Text = ""
+                main.mtbLED3ID.Text = ""
+                Assert.False(main.btnSendSettings.Enabled)
+                main.cbx3.Checked = True
+                Assert.True(main.btnSendSettings.Enabled)
+                main.mtbF1CID.Text = "01"
+                main.mtbF1CID.Text = "0101"
+                Assert.True(main.btnSendSettings.Enabled)
+                main.cbx1.Checked = True
+                main.cbx1.Checked = False
+                Dim before As Integer = Panel("A").Length
+                main.btnSendSettings.PerformClick()
+                Assert.True(WaitFor(Function() main.btnGetSettings.Enabled))
+                Dim said = Panel("A").Substring(before)
+                Assert.Contains("button 1 = 0101", said)
+                Assert.Contains("LED 1 = 0101", said)
+                Assert.Contains("button 3 = 0003", said)
+                main.cbx3.Checked = False
+                Assert.False(main.btnSendSettings.Enabled)
+                main.mtbBtn3ID.Text = "0101"
+                main.mtbLED3ID.Text = "0101"
+
                 main.cbFaderbank.Checked = True
                 Assert.False(main.btnSendSettings.Enabled)
                 For Each box In {main.mtbF9CID, main.mtbF10CID, main.mtbF11CID, main.mtbF12CID, main.mtbF13CID, main.mtbF14CID, main.mtbF15CID, main.mtbF16CID}
@@ -181,6 +215,35 @@ Public Class PanelTests
                 Assert.True(WaitFor(Function() Not main.mtbIPDSPNew.MaskCompleted))
                 Assert.Equal("setup saved: remote 10.77.0.99:48630", LastLine("A"))
 
+                ' Each disconnect writes back the address the panel had.
+                For i As Integer = 1 To 2
+                    Connect(main, "10.77.0.2")
+                    Disconnect(main)
+                    Assert.Equal("setup saved: remote 10.77.0.99:48630", LastLine("A"))
+                Next
+
+                ' A panel that doesn't answer: the address set fails and is told.
+                Using boxes As New Messages
+                    main.MSNetworkSetup.PerformClick()
+                    main.mtbIPDSPNew.Text = "010077000050"
+                    Freeze(True)
+                    Try
+                        main.btnSetIPDSPnew.PerformClick()
+                        Assert.True(WaitFor(Function() Not main.BWSetDSPIP.IsBusy))
+                    Finally
+                        Freeze(False)
+                    End Try
+                    Assert.Equal({"Error"}, boxes.Captions)
+                End Using
+                Connect(main, "10.77.0.2")
+                Disconnect(main)
+                Assert.Equal("setup saved: remote 10.77.0.99:48630", LastLine("A"))
+
+                main.MSNetworkSetup.PerformClick()
+                main.mtbIPxPicoNew.Text = "300077000002"
+                main.btnSetxPicoIP.PerformClick()
+                Assert.False(main.mtbIPxPicoNew.MaskCompleted)
+                Assert.True(main.btnSearchQualalio.Enabled)
                 main.mtbIPxPicoNew.Text = "010077000002"
                 Assert.True(main.btnSetxPicoIP.Enabled)
                 main.btnSetxPicoIP.PerformClick()

@@ -76,7 +76,8 @@ Public Class StartTests
                 lines(26) = "H48"
                 lines(27) = "N0"
                 main.SettingAuswerten(lines.ToArray())
-                Assert.True(main.cbHeartbeat.Checked)
+                Assert.False(main.cbHeartbeat.Checked)
+                Assert.Equal("", main.mtbHeartbeat.Text.Trim())
                 Assert.False(main.cbFaderbank.Checked)
             End Sub)
     End Sub
