@@ -81,17 +81,21 @@ Public Class Messages
 End Class
 
 Public Module Stand
-    ''' <summary>What the panel stand-in named has said so far (stubs/panel-net.sh).</summary>
-    Function Panel(ByVal name As String) As String
+    ''' <summary>A file the panel stand-ins leave in their folder (stubs/panel-net.sh).</summary>
+    Private Function StandFile(ByVal name As String) As String
         Dim logs As String = If(Environment.GetEnvironmentVariable("PANEL_LOGS"), "/tmp/belnedor-panel")
-        Return IO.File.ReadAllText(IO.Path.Combine(logs, name & ".log"))
+        Return IO.File.ReadAllText(IO.Path.Combine(logs, name))
+    End Function
+
+    ''' <summary>What the panel stand-in named has said so far.</summary>
+    Function Panel(ByVal name As String) As String
+        Return StandFile(name & ".log")
     End Function
 
     Private Declare Function kill Lib "libc" (ByVal pid As Integer, ByVal signal As Integer) As Integer
 
     ''' <summary>Stops panel A's stand-in, a panel that no longer answers, or lets it go on.</summary>
     Sub Freeze(ByVal frozen As Boolean)
-        Dim logs As String = If(Environment.GetEnvironmentVariable("PANEL_LOGS"), "/tmp/belnedor-panel")
-        kill(CInt(IO.File.ReadAllText(IO.Path.Combine(logs, "A.pid"))), If(frozen, 19, 18))
+        kill(CInt(StandFile("A.pid")), If(frozen, 19, 18))
     End Sub
 End Module
