@@ -21,22 +21,22 @@ Partial Public Class Main
                 If IPArray(1) = IPQualalioArray(1) Then
                     If IPArray(2) = IPQualalioArray(2) Then
 
-                        WrongAdapater = False
+                        WrongAdapter = False
 
                         getDSPIP()
 
                     Else
 
-                        WrongAdapater = True
+                        WrongAdapter = True
 
                     End If
                 Else
 
-                    WrongAdapater = True
+                    WrongAdapter = True
 
                 End If
             Else
-                WrongAdapater = True
+                WrongAdapter = True
             End If
 
         Else
@@ -61,26 +61,26 @@ Partial Public Class Main
             If IPArray(0) = IPQualalioArray(0) Then
                 If IPArray(1) = IPQualalioArray(1) Then
                     If IPArray(2) = IPQualalioArray(2) Then
-                        WrongAdapater = False
+                        WrongAdapter = False
 
                         getDSPIP()
 
                     Else
 
-                        WrongAdapater = True
+                        WrongAdapter = True
 
                     End If
                 Else
-                    WrongAdapater = True
+                    WrongAdapter = True
                 End If
             Else
-                WrongAdapater = True
+                WrongAdapter = True
 
             End If
 
         End If
 
-        If WrongAdapater = True Then
+        If WrongAdapter = True Then
 
             If Multinetwork = True Then
                 MsgBox("The selected QUALALIO is either in the wrong IP-range or you've selected the wrong Network adapter.", MsgBoxStyle.Critical, "Wrong IP-range!")
@@ -143,17 +143,17 @@ Partial Public Class Main
             If IPArray(0) = IPQualalioArray(0) Then
                 If IPArray(1) = IPQualalioArray(1) Then
                     If IPArray(2) = IPQualalioArray(2) Then
-                        WrongAdapater = False
+                        WrongAdapter = False
                         TimerConnect.Enabled = True
                         BWConnect.RunWorkerAsync()
                     Else
-                        WrongAdapater = True
+                        WrongAdapter = True
                     End If
                 Else
-                    WrongAdapater = True
+                    WrongAdapter = True
                 End If
             Else
-                WrongAdapater = True
+                WrongAdapter = True
             End If
 
         Else
@@ -176,22 +176,22 @@ Partial Public Class Main
             If IPArray(0) = IPQualalioArray(0) Then
                 If IPArray(1) = IPQualalioArray(1) Then
                     If IPArray(2) = IPQualalioArray(2) Then
-                        WrongAdapater = False
+                        WrongAdapter = False
                         TimerConnect.Enabled = True
                         BWConnect.RunWorkerAsync()
                     Else
-                        WrongAdapater = True
+                        WrongAdapter = True
                     End If
                 Else
-                    WrongAdapater = True
+                    WrongAdapter = True
                 End If
             Else
-                WrongAdapater = True
+                WrongAdapter = True
             End If
         End If
 
         ' On a range mismatch no worker was started, so the controls are re-enabled here directly.
-        If WrongAdapater = True Then
+        If WrongAdapter = True Then
 
             If Multinetwork = True Then
                 MsgBox("The selected QUALALIO is either in the wrong IP-range or you've selected the wrong Network adapter on the Network setup page.", MsgBoxStyle.Critical, "Wrong IP-range!")
@@ -201,7 +201,7 @@ Partial Public Class Main
 
             ControlBox = True
             MSNetworkSetup.Enabled = True
-            WrongAdapater = False
+            WrongAdapter = False
             btnSearchQualalio.Enabled = True
             lbQUALALIO.Enabled = True
             btnConnect.Enabled = True
@@ -223,12 +223,11 @@ Partial Public Class Main
 
         If success = True Then
 
-            Dim BWIPDSP As String = ""
-            BWIPDSP = tnSocket.RemoteEndPoint.ToString()
-            Dim index As Integer = InStr(BWIPDSP, ":")
-            BWIPDSP = BWIPDSP.Substring(0, index - 1)
+            Dim ConnectedIP As String = tnSocket.RemoteEndPoint.ToString()
+            Dim index As Integer = InStr(ConnectedIP, ":")
+            ConnectedIP = ConnectedIP.Substring(0, index - 1)
 
-            If IPQualalio = BWIPDSP Then
+            If IPQualalio = ConnectedIP Then
                 ' Only one UdpClient may be bound to 48630. It is created only while not
                 ' Connected, and disconnect closes it and clears Connected, so the next connect
                 ' binds it again.
@@ -257,7 +256,7 @@ Partial Public Class Main
             Else
                 ' The message names the address actually connected, so the user can tell which
                 ' unit answered.
-                MsgBox("The wrong QUALALIO is connected! Please reconfigure the QUALALIO with the IP " & BWIPDSP & "! Always click on disconnect before removing the QUALALIO!", MsgBoxStyle.Critical, "Wrong QUALALIO connected!")
+                MsgBox("The wrong QUALALIO is connected! Please reconfigure the QUALALIO with the IP " & ConnectedIP & "! Always click on disconnect before removing the QUALALIO!", MsgBoxStyle.Critical, "Wrong QUALALIO connected!")
                 success = False
             End If
 
@@ -495,7 +494,7 @@ Partial Public Class Main
                 If IPArray(1) = IPQualalioArray(1) Then
                     If IPArray(2) = IPQualalioArray(2) Then
 
-                        WrongAdapater = False
+                        WrongAdapter = False
 
                         ' IPDSPchanged is set first so setnewDSPIP doesn't re-capture the old
                         ' address. Once it is set, the next line makes disconnect restore the
@@ -512,16 +511,16 @@ Partial Public Class Main
 
                     Else
 
-                        WrongAdapater = True
+                        WrongAdapter = True
 
                     End If
                 Else
 
-                    WrongAdapater = True
+                    WrongAdapter = True
 
                 End If
             Else
-                WrongAdapater = True
+                WrongAdapter = True
             End If
 
         Else
@@ -544,7 +543,7 @@ Partial Public Class Main
             If IPArray(0) = IPQualalioArray(0) Then
                 If IPArray(1) = IPQualalioArray(1) Then
                     If IPArray(2) = IPQualalioArray(2) Then
-                        WrongAdapater = False
+                        WrongAdapter = False
 
                         IPDSPchanged = True
 
@@ -557,20 +556,20 @@ Partial Public Class Main
 
                     Else
 
-                        WrongAdapater = True
+                        WrongAdapter = True
 
                     End If
                 Else
-                    WrongAdapater = True
+                    WrongAdapter = True
                 End If
             Else
-                WrongAdapater = True
+                WrongAdapter = True
 
             End If
 
         End If
 
-        If WrongAdapater = True Then
+        If WrongAdapter = True Then
 
             If Multinetwork = True Then
                 MsgBox("The selected QUALALIO is either in the wrong IP-range or you've selected the wrong Network adapter on the Network setup page.", MsgBoxStyle.Critical, "Wrong IP-range!")
@@ -833,13 +832,11 @@ Partial Public Class Main
         ConvertandSendUDP(GetFW)
         ConvertandSendUDP(GetFW)
 
-        Dim Timestripped() As String
-
         ' Only the text before the first CR in answer is checked. answer is the reply text held by
         ' the form.
-        Timestripped = Split(answer, vbCr)
+        Dim AnswerLines() As String = Split(answer, vbCr)
 
-        GetFWVersion = FWVersionAuswerten(Timestripped(0))
+        GetFWVersion = FWVersionAuswerten(AnswerLines(0))
 
     End Function
 

@@ -428,90 +428,52 @@ Partial Public Class Main
     ''' </summary>
     Private Sub BWClientSend_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BWClientSend.DoWork
 
-        Dim SendDataIPDSP As String
-        SendDataIPDSP = FaderIDCmd + "1" + Fader1
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = FaderIDCmd + "2" + Fader2
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = FaderIDCmd + "3" + Fader3
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = FaderIDCmd + "4" + Fader4
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = FaderIDCmd + "5" + Fader5
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = FaderIDCmd + "6" + Fader6
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = FaderIDCmd + "7" + Fader7
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = FaderIDCmd + "8" + Fader8
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = ButtonIDCmd + "1" + Button1ID
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = ButtonIDCmd + "2" + Button2ID
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = ButtonIDCmd + "3" + Button3ID
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = ButtonIDCmd + "4" + Button4ID
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = ButtonIDCmd + "5" + Button5ID
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = LEDIDCmd + "1" + LED1ID
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = LEDIDCmd + "2" + LED2ID
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = LEDIDCmd + "3" + LED3ID
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = LEDIDCmd + "4" + LED4ID
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = LEDIDCmd + "5" + LED5ID
-        ConvertandSendUDP(SendDataIPDSP)
-        SendDataIPDSP = FaderbankCmd + Faderbank
-        ConvertandSendUDP(SendDataIPDSP)
+        ConvertandSendUDP(FaderIDCmd + "1" + Fader1)
+        ConvertandSendUDP(FaderIDCmd + "2" + Fader2)
+        ConvertandSendUDP(FaderIDCmd + "3" + Fader3)
+        ConvertandSendUDP(FaderIDCmd + "4" + Fader4)
+        ConvertandSendUDP(FaderIDCmd + "5" + Fader5)
+        ConvertandSendUDP(FaderIDCmd + "6" + Fader6)
+        ConvertandSendUDP(FaderIDCmd + "7" + Fader7)
+        ConvertandSendUDP(FaderIDCmd + "8" + Fader8)
+        ConvertandSendUDP(ButtonIDCmd + "1" + Button1ID)
+        ConvertandSendUDP(ButtonIDCmd + "2" + Button2ID)
+        ConvertandSendUDP(ButtonIDCmd + "3" + Button3ID)
+        ConvertandSendUDP(ButtonIDCmd + "4" + Button4ID)
+        ConvertandSendUDP(ButtonIDCmd + "5" + Button5ID)
+        ConvertandSendUDP(LEDIDCmd + "1" + LED1ID)
+        ConvertandSendUDP(LEDIDCmd + "2" + LED2ID)
+        ConvertandSendUDP(LEDIDCmd + "3" + LED3ID)
+        ConvertandSendUDP(LEDIDCmd + "4" + LED4ID)
+        ConvertandSendUDP(LEDIDCmd + "5" + LED5ID)
+        ConvertandSendUDP(FaderbankCmd + Faderbank)
         If cbHeartbeat.Checked = True Then
-            SendDataIPDSP = HeartbeatCmd + "1" + HeartbeatID
-            ConvertandSendUDP(SendDataIPDSP)
+            ConvertandSendUDP(HeartbeatCmd + "1" + HeartbeatID)
         Else
             ' The off form carries no ID.
-            SendDataIPDSP = HeartbeatCmd + "0"
-            ConvertandSendUDP(SendDataIPDSP)
+            ConvertandSendUDP(HeartbeatCmd + "0")
         End If
 
         ' With fader bank "0", faders "a" to "h" are sent with ID "0000" instead of Fader9 to
         ' Fader16.
         If Faderbank = "0" Then
-            SendDataIPDSP = FaderIDCmd + "a0000"
-            ConvertandSendUDP(SendDataIPDSP)
-            SendDataIPDSP = FaderIDCmd + "b0000"
-            ConvertandSendUDP(SendDataIPDSP)
-            SendDataIPDSP = FaderIDCmd + "c0000"
-            ConvertandSendUDP(SendDataIPDSP)
-            SendDataIPDSP = FaderIDCmd + "d0000"
-            ConvertandSendUDP(SendDataIPDSP)
-            SendDataIPDSP = FaderIDCmd + "e0000"
-            ConvertandSendUDP(SendDataIPDSP)
-            SendDataIPDSP = FaderIDCmd + "f0000"
-            ConvertandSendUDP(SendDataIPDSP)
-            SendDataIPDSP = FaderIDCmd + "g0000"
-            ConvertandSendUDP(SendDataIPDSP)
-            SendDataIPDSP = FaderIDCmd + "h0000"
-            ConvertandSendUDP(SendDataIPDSP)
+            ConvertandSendUDP(FaderIDCmd + "a0000")
+            ConvertandSendUDP(FaderIDCmd + "b0000")
+            ConvertandSendUDP(FaderIDCmd + "c0000")
+            ConvertandSendUDP(FaderIDCmd + "d0000")
+            ConvertandSendUDP(FaderIDCmd + "e0000")
+            ConvertandSendUDP(FaderIDCmd + "f0000")
+            ConvertandSendUDP(FaderIDCmd + "g0000")
+            ConvertandSendUDP(FaderIDCmd + "h0000")
         Else
-            SendDataIPDSP = FaderIDCmd + "a" + Fader9
-            ConvertandSendUDP(SendDataIPDSP)
-            SendDataIPDSP = FaderIDCmd + "b" + Fader10
-            ConvertandSendUDP(SendDataIPDSP)
-            SendDataIPDSP = FaderIDCmd + "c" + Fader11
-            ConvertandSendUDP(SendDataIPDSP)
-            SendDataIPDSP = FaderIDCmd + "d" + Fader12
-            ConvertandSendUDP(SendDataIPDSP)
-            SendDataIPDSP = FaderIDCmd + "e" + Fader13
-            ConvertandSendUDP(SendDataIPDSP)
-            SendDataIPDSP = FaderIDCmd + "f" + Fader14
-            ConvertandSendUDP(SendDataIPDSP)
-            SendDataIPDSP = FaderIDCmd + "g" + Fader15
-            ConvertandSendUDP(SendDataIPDSP)
-            SendDataIPDSP = FaderIDCmd + "h" + Fader16
-            ConvertandSendUDP(SendDataIPDSP)
+            ConvertandSendUDP(FaderIDCmd + "a" + Fader9)
+            ConvertandSendUDP(FaderIDCmd + "b" + Fader10)
+            ConvertandSendUDP(FaderIDCmd + "c" + Fader11)
+            ConvertandSendUDP(FaderIDCmd + "d" + Fader12)
+            ConvertandSendUDP(FaderIDCmd + "e" + Fader13)
+            ConvertandSendUDP(FaderIDCmd + "f" + Fader14)
+            ConvertandSendUDP(FaderIDCmd + "g" + Fader15)
+            ConvertandSendUDP(FaderIDCmd + "h" + Fader16)
         End If
 
         Try
@@ -758,7 +720,7 @@ Partial Public Class Main
             IPDSPSet = RemoteIP(0) + "." + RemoteIP(1) + "." + RemoteIP(2) + "." + RemoteIP(3)
             AppendTextBoxes(tbIPDSPSet, IPDSPSet)
 
-            For i66 As Integer = 0 To 10
+            For i As Integer = 0 To 10
                 Thread.Sleep(100)
             Next
 

@@ -15,7 +15,7 @@ Partial Public Class Main
     Public Function SettingAuswerten(ByVal Settings As String()) As Boolean
 
         'Local Variables
-        Dim HBEnadle, LEDBB As Boolean
+        Dim HBEnable, FBEnable As Boolean
 
         'Begin Function
         Dim Nr As Integer = InStr(Settings(0), "F1")
@@ -148,16 +148,16 @@ Partial Public Class Main
         ' Heartbeat = "49".
         Heartbeat = Settings(26).Substring(Nr, 2)
         If Heartbeat = "2" Then
-            HBEnadle = False
+            HBEnable = False
         ElseIf Heartbeat = "48" Then
-            HBEnadle = False
+            HBEnable = False
         ElseIf Heartbeat = "49" Then
-            ' Only "49" turns the heartbeat on. Every other value leaves HBEnadle at its default
+            ' Only "49" turns the heartbeat on. Every other value leaves HBEnable at its default
             ' of False.
-            HBEnadle = True
+            HBEnable = True
         End If
 
-        If HBEnadle = True Then
+        If HBEnable = True Then
             ' The ID follows the two flag characters, so "H491234" gives "1234".
             HeartbeatID = Settings(26).Substring(Nr + 2, 4)
         Else
@@ -169,7 +169,7 @@ Partial Public Class Main
         'change Checkboxes
         ' The heartbeat controls are always written, so a disabled heartbeat clears an earlier
         ' tick and ID. Replace above turns an empty ID into Nothing, which the box is not given.
-        AppendCheckBoxes(cbHeartbeat, HBEnadle)
+        AppendCheckBoxes(cbHeartbeat, HBEnable)
         AppendMaskedTextBoxes(mtbHeartbeat, If(HeartbeatID, ""))
 
         'Faderbank
@@ -177,14 +177,14 @@ Partial Public Class Main
         ' The single character after "N" is the fader-bank flag.
         Faderbank = Settings(27).Substring(Nr, 1)
         If Heartbeat = "0" Then
-            LEDBB = False
+            FBEnable = False
         ElseIf Faderbank = "1" Then
-            LEDBB = True
+            FBEnable = True
         End If
 
         ' Like the heartbeat box, the fader-bank box is always written, so a flag other than "1"
         ' clears an earlier tick.
-        If LEDBB = True Then
+        If FBEnable = True Then
             AppendCheckBoxes(cbFaderbank, True)
         Else
             AppendCheckBoxes(cbFaderbank, False)

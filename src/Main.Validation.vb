@@ -160,14 +160,14 @@ Partial Public Class Main
             a = client.Available
         End While
         If AnswerPresent = 1 Then
-            answer = UnicodeBytesToString(result)
+            answer = ASCIIBytesToString(result)
             AnswerPresent = 0
         End If
     End Sub
     ''' <summary>
-    ''' Despite the name, this decodes ASCII. Any byte above 0x7F becomes a question mark.
+    ''' Decodes the bytes as ASCII. Any byte above 0x7F becomes a question mark.
     ''' </summary>
-    Private Function UnicodeBytesToString(ByVal bytes As [Byte]()) As String
+    Private Function ASCIIBytesToString(ByVal bytes As [Byte]()) As String
         Return System.Text.Encoding.ASCII.GetString(bytes)
     End Function
 

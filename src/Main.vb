@@ -275,7 +275,7 @@ Partial Public Class Main
     ''' </summary>
     Dim IPArray(3) As String 'StringArray for the IP in different Bytes
     Dim IPQualalioArray(3) As String
-    Dim WrongAdapater As Boolean
+    Dim WrongAdapter As Boolean
 
     ''' <summary>
     ''' Shared fields belong to the class, not to a form, so every Main instance uses the same
