@@ -96,7 +96,7 @@ Partial Public Class Main
 
         ActivateButtons()
 
-        Timer3.Enabled = False
+        TimerDSPIP.Enabled = False
         pbProgressBar.Value = 0
         time = 0
 
@@ -109,13 +109,13 @@ Partial Public Class Main
     ''' pbProgressBar.Maximum must be at least 100, or the assignment throws. Every timer and
     ''' completion handler resets time to 0, so only one run may use it at a time.
     ''' </summary>
-    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
+    Private Sub TimerDSPIP_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerDSPIP.Tick
 
         time = time + 1
         pbProgressBar.Value = time
 
         If pbProgressBar.Value = 100 Then
-            Timer3.Enabled = False
+            TimerDSPIP.Enabled = False
             pbProgressBar.Value = 0
             time = 0
         End If
@@ -261,7 +261,7 @@ Partial Public Class Main
             End If
 
             If success = False Then
-                BWClient.CancelAsync()
+                BWGetSettings.CancelAsync()
                 TimerConnect.Enabled = False
                 AppendButtons(btnSearchQualalio, True)
                 AppendButtons(btnConnect, True)
@@ -590,7 +590,7 @@ Partial Public Class Main
         mtbIPDSPNew.Text = ""
         tbIPDSPSet.Text = ""
 
-        Timer3.Enabled = False
+        TimerDSPIP.Enabled = False
         pbProgressBar.Value = 0
         time = 0
 

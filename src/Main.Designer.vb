@@ -95,7 +95,7 @@ Partial Class Main
         Me.lbDSP = New System.Windows.Forms.Label
         Me.cbSymetrixDSP = New System.Windows.Forms.ComboBox
         Me.Button1 = New System.Windows.Forms.Button
-        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.pbSkalaFolie = New System.Windows.Forms.PictureBox
         Me.lbLEDID = New System.Windows.Forms.Label
         Me.lbButtonID = New System.Windows.Forms.Label
         Me.lbFaderNr8 = New System.Windows.Forms.Label
@@ -130,7 +130,7 @@ Partial Class Main
         Me.tbOut = New System.Windows.Forms.TextBox
         Me.tbCommandTest = New System.Windows.Forms.TextBox
         Me.Button4 = New System.Windows.Forms.Button
-        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.gbGetDSPIP = New System.Windows.Forms.GroupBox
         Me.tbIPDSPSet = New System.Windows.Forms.TextBox
         Me.lbDSPIPaddress = New System.Windows.Forms.Label
         Me.btnGetDSPIP = New System.Windows.Forms.Button
@@ -149,13 +149,13 @@ Partial Class Main
         Me.mtbIPxPicoNew = New System.Windows.Forms.MaskedTextBox
         Me.lbIPxPicoNew = New System.Windows.Forms.Label
         Me.FontDialog1 = New System.Windows.Forms.FontDialog
-        Me.BWClient = New System.ComponentModel.BackgroundWorker
+        Me.BWGetSettings = New System.ComponentModel.BackgroundWorker
         Me.BWConnect = New System.ComponentModel.BackgroundWorker
-        Me.BWClientSend = New System.ComponentModel.BackgroundWorker
+        Me.BWSendSettings = New System.ComponentModel.BackgroundWorker
         Me.SSBottom = New System.Windows.Forms.StatusStrip
         Me.pbProgressBar = New System.Windows.Forms.ToolStripProgressBar
-        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
-        Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
+        Me.TimerSendSettings = New System.Windows.Forms.Timer(Me.components)
+        Me.TimerGetSettings = New System.Windows.Forms.Timer(Me.components)
         Me.BWDisconnect = New System.ComponentModel.BackgroundWorker
         Me.TimerDisconnect = New System.Windows.Forms.Timer(Me.components)
         Me.TimerConnect = New System.Windows.Forms.Timer(Me.components)
@@ -163,7 +163,7 @@ Partial Class Main
         Me.btnRefreshNetwork = New System.Windows.Forms.Button
         Me.lbNetworkAdapter = New System.Windows.Forms.ListBox
         Me.BWGetIPDSP = New System.ComponentModel.BackgroundWorker
-        Me.Timer3 = New System.Windows.Forms.Timer(Me.components)
+        Me.TimerDSPIP = New System.Windows.Forms.Timer(Me.components)
         Me.gbFWVersion = New System.Windows.Forms.GroupBox
         Me.tbFWVersion = New System.Windows.Forms.TextBox
         Me.btnGetFWVersion = New System.Windows.Forms.Button
@@ -176,10 +176,10 @@ Partial Class Main
         Me.pbLogo1 = New System.Windows.Forms.PictureBox
         Me.MSMenu.SuspendLayout()
         Me.gbARVIGOSetup.SuspendLayout()
-        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pbSkalaFolie, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.gbFindArvigo.SuspendLayout()
         Me.gbNetworkSetup.SuspendLayout()
-        Me.GroupBox1.SuspendLayout()
+        Me.gbGetDSPIP.SuspendLayout()
         Me.gbArvigoSetIP.SuspendLayout()
         Me.gbSetIP.SuspendLayout()
         Me.gbDSPIP.SuspendLayout()
@@ -306,7 +306,7 @@ Partial Class Main
         Me.gbARVIGOSetup.Controls.Add(Me.lbDSP)
         Me.gbARVIGOSetup.Controls.Add(Me.cbSymetrixDSP)
         Me.gbARVIGOSetup.Controls.Add(Me.Button1)
-        Me.gbARVIGOSetup.Controls.Add(Me.PictureBox1)
+        Me.gbARVIGOSetup.Controls.Add(Me.pbSkalaFolie)
         Me.gbARVIGOSetup.Controls.Add(Me.lbLEDID)
         Me.gbARVIGOSetup.Controls.Add(Me.lbButtonID)
         Me.gbARVIGOSetup.Controls.Add(Me.lbFaderNr8)
@@ -1129,16 +1129,16 @@ Partial Class Main
         Me.Button1.UseVisualStyleBackColor = True
         Me.Button1.Visible = False
         '
-        'PictureBox1
+        'pbSkalaFolie
         '
-        Me.PictureBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
-        Me.PictureBox1.Image = My.Resources.Resources.CalriDexSkalaFolie
-        Me.PictureBox1.Location = New System.Drawing.Point(79, 100)
-        Me.PictureBox1.Name = "PictureBox1"
-        Me.PictureBox1.Size = New System.Drawing.Size(723, 403)
-        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.PictureBox1.TabIndex = 32
-        Me.PictureBox1.TabStop = False
+        Me.pbSkalaFolie.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.pbSkalaFolie.Image = My.Resources.Resources.CalriDexSkalaFolie
+        Me.pbSkalaFolie.Location = New System.Drawing.Point(79, 100)
+        Me.pbSkalaFolie.Name = "pbSkalaFolie"
+        Me.pbSkalaFolie.Size = New System.Drawing.Size(723, 403)
+        Me.pbSkalaFolie.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.pbSkalaFolie.TabIndex = 32
+        Me.pbSkalaFolie.TabStop = False
         '
         'lbLEDID
         '
@@ -1416,7 +1416,7 @@ Partial Class Main
         Me.gbNetworkSetup.Controls.Add(Me.tbOut)
         Me.gbNetworkSetup.Controls.Add(Me.tbCommandTest)
         Me.gbNetworkSetup.Controls.Add(Me.Button4)
-        Me.gbNetworkSetup.Controls.Add(Me.GroupBox1)
+        Me.gbNetworkSetup.Controls.Add(Me.gbGetDSPIP)
         Me.gbNetworkSetup.Controls.Add(Me.gbArvigoSetIP)
         Me.gbNetworkSetup.Controls.Add(Me.RichTextBox1)
         Me.gbNetworkSetup.Controls.Add(Me.gbSetIP)
@@ -1523,17 +1523,17 @@ Partial Class Main
         Me.Button4.UseVisualStyleBackColor = True
         Me.Button4.Visible = False
         '
-        'GroupBox1
+        'gbGetDSPIP
         '
-        Me.GroupBox1.Controls.Add(Me.tbIPDSPSet)
-        Me.GroupBox1.Controls.Add(Me.lbDSPIPaddress)
-        Me.GroupBox1.Controls.Add(Me.btnGetDSPIP)
-        Me.GroupBox1.Location = New System.Drawing.Point(302, 110)
-        Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(272, 60)
-        Me.GroupBox1.TabIndex = 57
-        Me.GroupBox1.TabStop = False
-        Me.GroupBox1.Text = "Get DSP Network Information"
+        Me.gbGetDSPIP.Controls.Add(Me.tbIPDSPSet)
+        Me.gbGetDSPIP.Controls.Add(Me.lbDSPIPaddress)
+        Me.gbGetDSPIP.Controls.Add(Me.btnGetDSPIP)
+        Me.gbGetDSPIP.Location = New System.Drawing.Point(302, 110)
+        Me.gbGetDSPIP.Name = "gbGetDSPIP"
+        Me.gbGetDSPIP.Size = New System.Drawing.Size(272, 60)
+        Me.gbGetDSPIP.TabIndex = 57
+        Me.gbGetDSPIP.TabStop = False
+        Me.gbGetDSPIP.Text = "Get DSP Network Information"
         '
         'tbIPDSPSet
         '
@@ -1715,17 +1715,17 @@ Partial Class Main
         Me.lbIPxPicoNew.TabIndex = 41
         Me.lbIPxPicoNew.Text = " IP-Address"
         '
-        'BWClient
+        'BWGetSettings
         '
-        Me.BWClient.WorkerSupportsCancellation = True
+        Me.BWGetSettings.WorkerSupportsCancellation = True
         '
         'BWConnect
         '
         Me.BWConnect.WorkerSupportsCancellation = True
         '
-        'BWClientSend
+        'BWSendSettings
         '
-        Me.BWClientSend.WorkerSupportsCancellation = True
+        Me.BWSendSettings.WorkerSupportsCancellation = True
         '
         'SSBottom
         '
@@ -1749,13 +1749,13 @@ Partial Class Main
         Me.pbProgressBar.Step = 1
         Me.pbProgressBar.Style = System.Windows.Forms.ProgressBarStyle.Continuous
         '
-        'Timer1
+        'TimerSendSettings
         '
-        Me.Timer1.Interval = 90
+        Me.TimerSendSettings.Interval = 90
         '
-        'Timer2
+        'TimerGetSettings
         '
-        Me.Timer2.Interval = 55
+        Me.TimerGetSettings.Interval = 55
         '
         'BWDisconnect
         '
@@ -1808,9 +1808,9 @@ Partial Class Main
         '
         Me.BWGetIPDSP.WorkerSupportsCancellation = True
         '
-        'Timer3
+        'TimerDSPIP
         '
-        Me.Timer3.Interval = 150
+        Me.TimerDSPIP.Interval = 150
         '
         'gbFWVersion
         '
@@ -1927,12 +1927,12 @@ Partial Class Main
         Me.MSMenu.PerformLayout()
         Me.gbARVIGOSetup.ResumeLayout(False)
         Me.gbARVIGOSetup.PerformLayout()
-        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.pbSkalaFolie, System.ComponentModel.ISupportInitialize).EndInit()
         Me.gbFindArvigo.ResumeLayout(False)
         Me.gbNetworkSetup.ResumeLayout(False)
         Me.gbNetworkSetup.PerformLayout()
-        Me.GroupBox1.ResumeLayout(False)
-        Me.GroupBox1.PerformLayout()
+        Me.gbGetDSPIP.ResumeLayout(False)
+        Me.gbGetDSPIP.PerformLayout()
         Me.gbArvigoSetIP.ResumeLayout(False)
         Me.gbArvigoSetIP.PerformLayout()
         Me.gbSetIP.ResumeLayout(False)

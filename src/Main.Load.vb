@@ -90,29 +90,29 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Timer2 drives the progress bar while BWClient reads the panel's settings.
+    ''' TimerGetSettings drives the progress bar while BWGetSettings reads the panel's settings.
     ''' </summary>
     Private Sub btnGetSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetSettings.Click
         btnDisconnect.Enabled = False
         DeactivateButtons()
-        Timer2.Enabled = True
-        BWClient.RunWorkerAsync()
+        TimerGetSettings.Enabled = True
+        BWGetSettings.RunWorkerAsync()
     End Sub
 
-    Private Sub BWClient_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BWClient.DoWork
+    Private Sub BWGetSettings_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BWGetSettings.DoWork
         ConvertandSendUDP(GetAll)
         SettingAuswerten(Split(answer, Chr(13)))
     End Sub
 
     ''' <summary>
-    ''' Writes the typed address into the panel's setup menu as the DSP's address, with Timer3
+    ''' Writes the typed address into the panel's setup menu as the DSP's address, with TimerDSPIP
     ''' showing progress.
     ''' </summary>
     Private Sub btnSetIPDSPnew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetIPDSPnew.Click
         MSARVIGOSetup.Enabled = False
         DeactivateButtons()
         IPDSP = mtbIPDSPNew.Text
-        Timer3.Enabled = True
+        TimerDSPIP.Enabled = True
         BWSetDSPIP.RunWorkerAsync()
     End Sub
 

@@ -89,14 +89,14 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Stops the Timer2 progress display and clears the shared tick counter, so the next Timer1 or
-    ''' Timer2 run starts from 0.
+    ''' Stops the TimerGetSettings progress display and clears the shared tick counter, so the next
+    ''' TimerSendSettings or TimerGetSettings run starts from 0.
     ''' </summary>
-    Private Sub BWClient_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BWClient.RunWorkerCompleted
-        Timer2.Enabled = False
+    Private Sub BWGetSettings_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BWGetSettings.RunWorkerCompleted
+        TimerGetSettings.Enabled = False
         time = 0
         pbProgressBar.Value = 0
-        BWClient.CancelAsync()
+        BWGetSettings.CancelAsync()
         ActivateButtons()
         btnDisconnect.Enabled = True
     End Sub
@@ -399,7 +399,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub lbQualalio_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles lbQualalio.SelectedIndexChanged
+    Private Sub lbQUALALIO_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles lbQUALALIO.SelectedIndexChanged
         Dim ListBoxItem As String
         ListBoxItem = lbQUALALIO.SelectedItem
         If ListBoxItem Is Nothing Then
@@ -410,23 +410,23 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Timer1 drives the progress bar on its own 100-tick count, not from how far the sending has
-    ''' got.
+    ''' TimerSendSettings drives the progress bar on its own 100-tick count, not from how far the
+    ''' sending has got.
     ''' </summary>
     Private Sub btnSendSettings_Click(sender As System.Object, e As System.EventArgs) Handles btnSendSettings.Click
         btnDisconnect.Enabled = False
 
         DeactivateButtons()
 
-        Timer1.Enabled = True
-        BWClientSend.RunWorkerAsync()
+        TimerSendSettings.Enabled = True
+        BWSendSettings.RunWorkerAsync()
     End Sub
 
     ''' <summary>
     ''' Runs on the worker thread. The order is faders 1 to 8, buttons 1 to 5, LEDs 1 to 5, fader
     ''' bank and heartbeat, then faders 9 to 16 addressed as "a" to "h".
     ''' </summary>
-    Private Sub BWClientSend_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BWClientSend.DoWork
+    Private Sub BWSendSettings_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BWSendSettings.DoWork
 
         ConvertandSendUDP(FaderIDCmd + "1" + Fader1)
         ConvertandSendUDP(FaderIDCmd + "2" + Fader2)
@@ -477,42 +477,42 @@ Partial Public Class Main
         End If
 
         Try
-            BWClient.CancelAsync()
+            BWGetSettings.CancelAsync()
         Catch ex As SocketException
             client.Close()
-            BWClient.CancelAsync()
+            BWGetSettings.CancelAsync()
             ActivateButtons()
             Exit Sub
         Finally
-            BWClient.CancelAsync()
+            BWGetSettings.CancelAsync()
         End Try
 
     End Sub
 
-    Private Sub BWClientSend_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BWClientSend.RunWorkerCompleted
+    Private Sub BWSendSettings_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BWSendSettings.RunWorkerCompleted
         ActivateButtons()
         btnDisconnect.Enabled = True
-        BWClientSend.CancelAsync()
+        BWSendSettings.CancelAsync()
     End Sub
 
     ''' <summary>
-    ''' The time counter is shared with Timer2. The bar is reset to 0 once it reaches 100.
+    ''' The time counter is shared with TimerGetSettings. The bar is reset to 0 once it reaches 100.
     ''' </summary>
-    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
+    Private Sub TimerSendSettings_Tick(sender As System.Object, e As System.EventArgs) Handles TimerSendSettings.Tick
         time += 1
         pbProgressBar.Value = time
         If pbProgressBar.Value = 100 Then
-            Timer1.Enabled = False
+            TimerSendSettings.Enabled = False
             pbProgressBar.Value = 0
             time = 0
         End If
     End Sub
 
-    Private Sub Timer2_Tick(sender As System.Object, e As System.EventArgs) Handles Timer2.Tick
+    Private Sub TimerGetSettings_Tick(sender As System.Object, e As System.EventArgs) Handles TimerGetSettings.Tick
         time += 1
         pbProgressBar.Value = time
         If pbProgressBar.Value = 100 Then
-            Timer2.Enabled = False
+            TimerGetSettings.Enabled = False
             pbProgressBar.Value = 0
             time = 0
         End If
@@ -549,7 +549,7 @@ Partial Public Class Main
     Private Sub btnGetDSPIP_Click(sender As System.Object, e As System.EventArgs) Handles btnGetDSPIP.Click
         MSARVIGOSetup.Enabled = False
         DeactivateButtons()
-        Timer3.Enabled = True
+        TimerDSPIP.Enabled = True
         BWGetIPDSP.RunWorkerAsync()
     End Sub
 

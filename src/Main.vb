@@ -79,7 +79,7 @@ Partial Public Class Main
     ''' controls directly. ProgressChanged and RunWorkerCompleted come back to the UI thread when
     ''' the worker is started from it.
     ''' </summary>
-    Friend WithEvents BWClient As System.ComponentModel.BackgroundWorker '= initially nothing
+    Friend WithEvents BWGetSettings As System.ComponentModel.BackgroundWorker '= initially nothing
     Friend WithEvents BWConnect As System.ComponentModel.BackgroundWorker '= initially nothing
     Friend WithEvents gbArvigoSetIP As System.Windows.Forms.GroupBox '= initially nothing
     Friend WithEvents mtbIPArvigoNew As System.Windows.Forms.MaskedTextBox '= initially nothing
@@ -101,23 +101,23 @@ Partial Public Class Main
     Friend WithEvents gbFindArvigo As System.Windows.Forms.GroupBox '= initially nothing
     Friend WithEvents btnSearchQualalio As System.Windows.Forms.Button '= initially nothing
     Friend WithEvents lbQUALALIO As System.Windows.Forms.ListBox '= initially nothing
-    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox '= initially nothing
+    Friend WithEvents pbSkalaFolie As System.Windows.Forms.PictureBox '= initially nothing
     Friend WithEvents btnSendSettings As System.Windows.Forms.Button '= initially nothing
-    Friend WithEvents BWClientSend As System.ComponentModel.BackgroundWorker '= initially nothing
+    Friend WithEvents BWSendSettings As System.ComponentModel.BackgroundWorker '= initially nothing
     Friend WithEvents SSBottom As System.Windows.Forms.StatusStrip '= initially nothing
     Friend WithEvents pbProgressBar As System.Windows.Forms.ToolStripProgressBar '= initially nothing
     ''' <summary>
     ''' Windows Forms timers raise Tick on the UI thread, so a slow Tick handler blocks the whole
     ''' form until it returns.
     ''' </summary>
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer '= initially nothing
-    Friend WithEvents Timer2 As System.Windows.Forms.Timer '= initially nothing
+    Friend WithEvents TimerSendSettings As System.Windows.Forms.Timer '= initially nothing
+    Friend WithEvents TimerGetSettings As System.Windows.Forms.Timer '= initially nothing
     Friend WithEvents tbIPDSPSet As System.Windows.Forms.TextBox '= initially nothing
     Friend WithEvents btnGetDSPIP As System.Windows.Forms.Button '= initially nothing
     Friend WithEvents lbDSPIPaddress As System.Windows.Forms.Label '= initially nothing
     Friend WithEvents btnConnect As System.Windows.Forms.Button '= initially nothing
     Friend WithEvents btnDisconnect As System.Windows.Forms.Button '= initially nothing
-    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox '= initially nothing
+    Friend WithEvents gbGetDSPIP As System.Windows.Forms.GroupBox '= initially nothing
     Friend WithEvents lbDSPortNr As System.Windows.Forms.Label '= initially nothing
     Friend WithEvents tbPortDSPSet As System.Windows.Forms.TextBox '= initially nothing
     Friend WithEvents lbDSPPortNew As System.Windows.Forms.Label '= initially nothing
@@ -170,14 +170,15 @@ Partial Public Class Main
     Friend WithEvents btnIdentify As System.Windows.Forms.Button '= initially nothing
     Friend WithEvents BWDisconnect As System.ComponentModel.BackgroundWorker '= initially nothing
     ''' <summary>
-    ''' TimerDisconnect, TimerConnect and TimerIdentify are UI-thread timers like Timer1 and Timer2.
+    ''' TimerDisconnect, TimerConnect and TimerIdentify are UI-thread timers like TimerSendSettings and
+    ''' TimerGetSettings.
     ''' </summary>
     Friend WithEvents TimerDisconnect As System.Windows.Forms.Timer '= initially nothing
     Friend WithEvents TimerConnect As System.Windows.Forms.Timer '= initially nothing
     Friend WithEvents gbNetworkAdapter As System.Windows.Forms.GroupBox '= initially nothing
     Friend WithEvents lbNetworkAdapter As System.Windows.Forms.ListBox '= initially nothing
     Friend WithEvents BWGetIPDSP As System.ComponentModel.BackgroundWorker
-    Friend WithEvents Timer3 As System.Windows.Forms.Timer
+    Friend WithEvents TimerDSPIP As System.Windows.Forms.Timer
     Friend WithEvents gbFWVersion As System.Windows.Forms.GroupBox
     Friend WithEvents tbFWVersion As System.Windows.Forms.TextBox
     Friend WithEvents btnGetFWVersion As System.Windows.Forms.Button
