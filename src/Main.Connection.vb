@@ -2,7 +2,6 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.Text
 Imports System.Threading.Thread
-Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 
 Partial Public Class Main
 
@@ -47,7 +46,7 @@ Partial Public Class Main
 
             For Each address In localIPAddresses
 
-                If address.AddressFamily.ToString() = ProtocolFamily.InterNetwork.ToString() Then
+                If address.AddressFamily = AddressFamily.InterNetwork Then
 
                     IP = address.ToString()
 
@@ -162,7 +161,7 @@ Partial Public Class Main
 
             For Each address In localIPAddresses
 
-                If address.AddressFamily.ToString() = ProtocolFamily.InterNetwork.ToString() Then
+                If address.AddressFamily = AddressFamily.InterNetwork Then
 
                     IP = address.ToString()
 
@@ -212,8 +211,6 @@ Partial Public Class Main
     End Sub
 
     Private Sub BWConnect_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BWConnect.DoWork
-
-        Dim hostname As String = System.Net.Dns.GetHostName()
 
         ' During setup the device's remote IP is set to this computer's own address, so its UDP
         ' traffic arrives here. Disconnect writes back the address read at connect time.
@@ -529,7 +526,7 @@ Partial Public Class Main
 
             For Each address In localIPAddresses
 
-                If address.AddressFamily.ToString() = ProtocolFamily.InterNetwork.ToString() Then
+                If address.AddressFamily = AddressFamily.InterNetwork Then
 
                     IP = address.ToString()
 
@@ -687,15 +684,7 @@ Partial Public Class Main
 
         ' The address written back is the one captured at connect, or the one set later through
         ' BWSetDSPIP.
-        If IPDSPchanged Then
-
-            IPDSP = IPDSPSetold
-
-        Else
-
-            IPDSP = IPDSPSetold
-
-        End If
+        IPDSP = IPDSPSetold
 
         success = setnewDSPIP()
 

@@ -114,21 +114,14 @@ Partial Public Class Main
         btnSearchQualalio.Enabled = False
         Dim Bootme As Byte()
 
-        Dim bRepeater As Boolean = True
         ' With Multinetwork the socket binds to the chosen local address IP instead of all
         ' adapters, once one is chosen.
         If Multinetwork = True And IPSelected = True Then
-            If bRepeater = True Then
-                receivePoint = New IPEndPoint(IPAddress.Parse(IP), 30718)
-                client = New UdpClient(receivePoint)
-                bRepeater = False
-            End If
+            receivePoint = New IPEndPoint(IPAddress.Parse(IP), 30718)
+            client = New UdpClient(receivePoint)
         Else
-            If bRepeater = True Then
-                receivePoint = New IPEndPoint(IPAddress.Any, 30718)
-                client = New UdpClient(30718)
-                bRepeater = False
-            End If
+            receivePoint = New IPEndPoint(IPAddress.Any, 30718)
+            client = New UdpClient(30718)
         End If
 
         Bootme = New Byte() _
@@ -307,7 +300,6 @@ Partial Public Class Main
                 0
         }
 
-        Dim i1, i2, i3, i4, iWert1, iWert2 As Integer
         Dim b1, b2, b3, b4 As Byte
         Dim by1, by2 As Byte
 
@@ -324,19 +316,12 @@ Partial Public Class Main
         ' Each part must be numeric and from 0 to 255, or Convert throws. Then the entry is cleared,
         ' as the ID fields clear a value out of range, the port is freed and the buttons come back.
         Try
-            i1 = Convert.ToInt32(XPicoNew(0))
-            i2 = Convert.ToInt32(XPicoNew(1))
-            i3 = Convert.ToInt32(XPicoNew(2))
-            i4 = Convert.ToInt32(XPicoNew(3))
-            iWert1 = Convert.ToInt32(XpicoMac(0), 16)
-            iWert2 = Convert.ToInt32(XpicoMac(1), 16)
-
-            b1 = Convert.ToByte(i1)
-            b2 = Convert.ToByte(i2)
-            b3 = Convert.ToByte(i3)
-            b4 = Convert.ToByte(i4)
-            by1 = Convert.ToByte(iWert1)
-            by2 = Convert.ToByte(iWert2)
+            b1 = Convert.ToByte(XPicoNew(0))
+            b2 = Convert.ToByte(XPicoNew(1))
+            b3 = Convert.ToByte(XPicoNew(2))
+            b4 = Convert.ToByte(XPicoNew(3))
+            by1 = Convert.ToByte(XpicoMac(0), 16)
+            by2 = Convert.ToByte(XpicoMac(1), 16)
         Catch ex As Exception
             client.Close()
             mtbIPxPicoNew.Text = ""

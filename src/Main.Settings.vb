@@ -264,8 +264,7 @@ Partial Public Class Main
         ' call goes through Invoke, which waits until the UI thread has run this method again with
         ' the same arguments.
         If CB.InvokeRequired Then
-            Dim d As New AppendCheckBoxDelegate(AddressOf AppendCheckBoxes)
-            CB.Invoke(d, New Object() {CB, Checked})
+            CB.Invoke(New AppendCheckBoxDelegate(AddressOf AppendCheckBoxes), New Object() {CB, Checked})
         Else
             CB.Checked = Checked
         End If
@@ -273,8 +272,7 @@ Partial Public Class Main
 
     Private Sub AppendTextBoxes(ByVal TB As TextBox, ByVal txt As String)
         If TB.InvokeRequired Then
-            Dim d As New AppendTextBoxDelegate(AddressOf AppendTextBoxes)
-            TB.Invoke(d, New Object() {TB, txt})
+            TB.Invoke(New AppendTextBoxDelegate(AddressOf AppendTextBoxes), New Object() {TB, txt})
         Else
             TB.Text = txt
         End If
@@ -282,8 +280,7 @@ Partial Public Class Main
 
     Private Sub AppendMaskedTextBoxes(ByVal MTB As MaskedTextBox, ByVal txt As String)
         If MTB.InvokeRequired Then
-            Dim d As New AppendMaskedTextBoxDelegate(AddressOf AppendMaskedTextBoxes)
-            MTB.Invoke(d, New Object() {MTB, txt})
+            MTB.Invoke(New AppendMaskedTextBoxDelegate(AddressOf AppendMaskedTextBoxes), New Object() {MTB, txt})
         Else
             MTB.Text = txt
         End If
@@ -291,8 +288,7 @@ Partial Public Class Main
 
     Private Sub AppendComboBoxes(ByVal TB As ComboBox, ByVal Nr As Integer)
         If TB.InvokeRequired Then
-            Dim d As New AppendComboBoxDelegate(AddressOf AppendComboBoxes)
-            TB.Invoke(d, New Object() {TB, Nr})
+            TB.Invoke(New AppendComboBoxDelegate(AddressOf AppendComboBoxes), New Object() {TB, Nr})
         Else
             TB.SelectedIndex = Nr
         End If

@@ -87,8 +87,6 @@ Partial Public Class Main
     ''' </summary>
     Private Sub SetupSettings()
 
-        Dim bytReceive As [Byte]() ' Incoming data as bytes
-        Dim ResString As String ' Response message
         Dim splitString() As String
         receivePoint = New IPEndPoint(IPAddress.Any, 48630)
         ' Binding the fixed port 48630 fails with a SocketException if another socket still holds
@@ -117,20 +115,18 @@ Partial Public Class Main
         Dim strBuffer As Char()
         Dim bytSend As Byte()
         Dim bytDataSend(100) As Byte
-        Dim Array(100) As Integer
         Dim a, i, leng As Integer
         leng = Data.Length
         i = leng - 1
         strBuffer = Data.ToCharArray()
         For a = 0 To i
-            Array(a) = Convert.ToInt32(strBuffer(a))
-            bytDataSend(a) = Convert.ToByte(Array(a))
+            bytDataSend(a) = Convert.ToByte(strBuffer(a))
         Next
         ' The CR goes at index leng, right after the last character. The copy below takes leng + 1
         ' bytes so the CR is included.
         bytDataSend(leng) = 13
         ReDim bytSend(leng)
-        System.Array.Copy(bytDataSend, bytSend, leng + 1)
+        Array.Copy(bytDataSend, bytSend, leng + 1)
         client.Send(bytSend, bytSend.Length, IPQualalio, 10001)
         ' Gives the device 350 ms to reply before the receive queue is drained. This blocks the
         ' calling thread, so the three commands in SetupSettings take at least 1.05 s.
@@ -145,10 +141,7 @@ Partial Public Class Main
     ''' </summary>
     Sub GetAnswer()
         Dim result As [Byte]() ' Incoming data as bytes
-        Dim ResString As String ' Response message
-        Dim dp As Boolean = False
         Dim a As Integer
-        Dim splitSTring(5) As String
         Dim AnswerPresent As Integer
         a = client.Available
         ' Receive is only called while Available reports queued bytes, so this loop never waits
